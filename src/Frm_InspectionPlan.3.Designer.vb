@@ -1,0 +1,54 @@
+Partial Class Frm_InspectionPlan
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Txt_Note1 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents Lbl_Include_Previous_Readings As DevComponents.DotNetBar.LabelX
+    Friend WithEvents Chk_Previous_Readings As DevComponents.DotNetBar.Controls.CheckBoxX
+    Friend WithEvents TabControlPanel1 As DevComponents.DotNetBar.TabControlPanel
+    Friend WithEvents TabItem2 As DevComponents.DotNetBar.TabItem
+    Friend WithEvents WkBook_CylanexInspectionPlan As SpreadsheetGear.Windows.Forms.WorkbookView
+    Friend WithEvents WBkView_Previous As SpreadsheetGear.Windows.Forms.WorkbookView
+    Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents Wbk_Loadcheck As SpreadsheetGear.Windows.Forms.WorkbookView
+    Friend WithEvents CmbI_Calibration As DevComponents.Editors.ComboItem
+    Friend WithEvents CmbI_Optional As DevComponents.Editors.ComboItem
+    Friend WithEvents Txt_Sheets As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents Lbl_Sheets As DevComponents.DotNetBar.LabelX
+    Friend WithEvents Grp_3D_Locations As DevComponents.DotNetBar.Controls.GroupPanel
+    Friend WithEvents Grd_WorksheetNames As C1.Win.C1FlexGrid.C1FlexGrid
+    Friend WithEvents Grd_ColumnText As C1.Win.C1FlexGrid.C1FlexGrid
+    Friend WithEvents Grd_RowText As C1.Win.C1FlexGrid.C1FlexGrid
+    Friend WithEvents GroupPanel1 As DevComponents.DotNetBar.Controls.GroupPanel
+    Friend WithEvents Btn_LoadSheel As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents Btn_Select_Range As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents Txt_SelectionRange As System.Windows.Forms.TextBox
+    Friend WithEvents Lbl_Label_Text As System.Windows.Forms.Label
+    Friend WithEvents Chk_SequenceTest As DevComponents.DotNetBar.Controls.CheckBoxX
+    Friend WithEvents Lbl_CustomTitles As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LstView_Inspections As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader1 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader2 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader3 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader4 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader5 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader6 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ImL_Icons As System.Windows.Forms.ImageList
+    Friend WithEvents ImL_LargeIcons As System.Windows.Forms.ImageList
+    Friend WithEvents Dlg_SavIPPlans As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents Dlg_OpenIPPlans As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents Chk_AlarmEnabled As DevComponents.DotNetBar.Controls.CheckBoxX
+    Friend WithEvents CtxMenu_PlanOptions As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents CtxItem_RecallPlan As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CtxItem_DeletePlan As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CtxItem_SavePlan As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents WZR_IPSettings As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents WZR_IPNotes As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents Btn_Wzr_Notes_Next As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents Btn_Wzr_IPSettings_Next As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents WZR_CustomLebels As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents Btn_Wzr_Notes_Back As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents WZR_Previous_Readings As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents Btn_Wzr_CustomLebels_Back As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents Btn_Wzr_CustomLabels_Next As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents WZR_InspectionPLan As DevComponents.DotNetBar.PanelEx
+End Class

@@ -1,0 +1,55 @@
+Partial Class Frm_MainContainer
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents FDlg_SaveFile As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents FDlg_OpenFile As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents Btn_QuickWeb As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents RibbonPanel1 As DevComponents.DotNetBar.RibbonPanel
+    Friend WithEvents RibbonBar4 As DevComponents.DotNetBar.RibbonBar
+    Friend WithEvents ItemContainer14 As DevComponents.DotNetBar.ItemContainer
+    Friend WithEvents LabelItem3 As DevComponents.DotNetBar.LabelItem
+    Friend WithEvents cmb_Languages As DevComponents.DotNetBar.ComboBoxItem
+    Friend WithEvents RTab_Settings As DevComponents.DotNetBar.RibbonTabItem
+    Friend WithEvents CmbItem_English As DevComponents.Editors.ComboItem
+    Friend WithEvents ImList_Flags As System.Windows.Forms.ImageList
+    Friend WithEvents RBar_Stores_DuelView As DevComponents.DotNetBar.RibbonBar
+    Friend WithEvents ItemContainer15 As DevComponents.DotNetBar.ItemContainer
+    Friend WithEvents Btn_AScanView As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents CmbItem_Super As DevComponents.Editors.ComboItem
+    Friend WithEvents CmbItem_Quad As DevComponents.Editors.ComboItem
+    Friend WithEvents Cmb_ItemActiveView As DevComponents.Editors.ComboItem
+    Friend WithEvents CmbItem_Russian As DevComponents.Editors.ComboItem
+    Friend WithEvents Btn_Help As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents Btn_Aboutme As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents Rbar_Thick_Data As DevComponents.DotNetBar.RibbonBar
+    Friend WithEvents Rbar_Thick_Modes As DevComponents.DotNetBar.RibbonBar
+    Friend WithEvents ItemContainer20 As DevComponents.DotNetBar.ItemContainer
+    Friend WithEvents Btn_ImportSonatest As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents ItemContainer21 As DevComponents.DotNetBar.ItemContainer
+    Friend WithEvents Btn_Think_importIP As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents RibbonPanel3 As DevComponents.DotNetBar.RibbonPanel
+    Friend WithEvents RTab_Thickness As DevComponents.DotNetBar.RibbonTabItem
+    Friend WithEvents RBar_LicenceKey As DevComponents.DotNetBar.RibbonBar
+    Friend WithEvents ItemContainer22 As DevComponents.DotNetBar.ItemContainer
+    Friend WithEvents Btn_LicenceKeyEntry As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents RBarClose As DevComponents.DotNetBar.RibbonBar
+    Friend WithEvents Btn_CloseLiceneKey As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents Rbar_Home As DevComponents.DotNetBar.RibbonBar
+    Friend WithEvents Btn_Home As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents RibbonBar8 As DevComponents.DotNetBar.RibbonBar
+    Friend WithEvents Btn_Upgrade_Home As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents RBar_IP_Home As DevComponents.DotNetBar.RibbonBar
+    Friend WithEvents Btn_AdvT_Home As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents RibbonBar6 As DevComponents.DotNetBar.RibbonBar
+    Friend WithEvents Btn_ThickHome As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents RBar_Stores_Home As DevComponents.DotNetBar.RibbonBar
+    Friend WithEvents Btn_WaveformHome As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents RPanel_DataAnalysis As DevComponents.DotNetBar.RibbonPanel
+    Friend WithEvents RTab_InspectionPView As DevComponents.DotNetBar.RibbonTabItem
+    Friend WithEvents Rbar_DA_Home As DevComponents.DotNetBar.RibbonBar
+    Friend WithEvents Btn_InspectViewHome As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents ItemContainer7 As DevComponents.DotNetBar.ItemContainer
+    Friend WithEvents Btn_DeleteBScans As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents Btn_DeleteInspection As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents RBar_Valid_Plans As DevComponents.DotNetBar.RibbonBar
+End Class

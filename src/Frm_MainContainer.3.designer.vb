@@ -1,0 +1,49 @@
+Partial Class Frm_MainContainer
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Cmb_InspectionPlans As DevComponents.DotNetBar.ComboBoxItem
+    Friend WithEvents Btn_Display As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents ComboItem1 As DevComponents.Editors.ComboItem
+    Friend WithEvents ComboItem2 As DevComponents.Editors.ComboItem
+    Friend WithEvents ComboItem3 As DevComponents.Editors.ComboItem
+    Friend WithEvents Rbar_ExportData As DevComponents.DotNetBar.RibbonBar
+    Friend WithEvents ItemContainer9 As DevComponents.DotNetBar.ItemContainer
+    Friend WithEvents Btn_ExportData As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents RBar_DA_File As DevComponents.DotNetBar.RibbonBar
+    Friend WithEvents Btn_SaveFile As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents Btn_OpenIP As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents Btn_SaveIP As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents RibbonPanel2 As DevComponents.DotNetBar.RibbonPanel
+    Friend WithEvents RTab_Options As DevComponents.DotNetBar.RibbonTabItem
+    Friend WithEvents RibbonBar1 As DevComponents.DotNetBar.RibbonBar
+    Friend WithEvents Btn_OptionsHome As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents RBar_Files As DevComponents.DotNetBar.RibbonBar
+    Friend WithEvents Btn_OpenIPCollection As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents Btn_SaveIPCollection As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents ItemContainer10 As DevComponents.DotNetBar.ItemContainer
+    Friend WithEvents RBar_ViewType As DevComponents.DotNetBar.RibbonBar
+    Friend WithEvents Btn_MinMaxView As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents ItemContainer18 As DevComponents.DotNetBar.ItemContainer
+    Friend WithEvents Btn_ScanView As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents RibbonBar2 As DevComponents.DotNetBar.RibbonBar
+    Friend WithEvents ItemContainer19 As DevComponents.DotNetBar.ItemContainer
+    Friend WithEvents Btn_OpenCollection As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents Btn_Save_Collection As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents RBar_Loaded As DevComponents.DotNetBar.RibbonBar
+    Friend WithEvents ItemContainer23 As DevComponents.DotNetBar.ItemContainer
+    Friend WithEvents Btn_ClearLoadedPlans As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents Btn_SaveExcel As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents Btn_RangeView As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents Btn_CalibrationView As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents Btn_SplitView As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents Btn_ActiveView As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents RBar_CreateActions As DevComponents.DotNetBar.RibbonBar
+    Friend WithEvents ItemContainer16 As DevComponents.DotNetBar.ItemContainer
+    Friend WithEvents Btn_Generate_IP As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents RBar_DataView As DevComponents.DotNetBar.RibbonBar
+    Friend WithEvents Btn_DataView As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents Btn_PlanView As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents Btn_BLNView As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents Btn_SaveInspectionPlan2 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents Btn_SaveExcelFile As DevComponents.DotNetBar.ButtonItem
+End Class

@@ -1,0 +1,145 @@
+Imports DevComponents.DotNetBar
+Imports DevComponents.DotNetBar.Controls
+Imports DevComponents.DotNetBar.Rendering
+Imports C1.C1FlexGrid
+Imports System.ComponentModel
+Imports SpreadsheetGear
+Imports SpreadsheetGear.Advanced
+Imports Microsoft.Office.Interop
+Imports System.DBNull
+Imports System.Drawing.Text
+
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Public Class Frm_Waveform
+    Inherits System.Windows.Forms.Form
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    Friend WithEvents Txt_CP_PRF As System.Windows.Forms.Label
+    Friend WithEvents Lbl_CP_PRFMax As System.Windows.Forms.Label
+    Friend WithEvents Txt_CP_Type As System.Windows.Forms.Label
+    Friend WithEvents Txt_CP_Edge As System.Windows.Forms.Label
+    Friend WithEvents Txt_CP_Volts As System.Windows.Forms.Label
+    Friend WithEvents Txt_CP_TXWidth As System.Windows.Forms.Label
+    Friend WithEvents Lbl_CP_Type As System.Windows.Forms.Label
+    Friend WithEvents Lbl_CP_Volts As System.Windows.Forms.Label
+    Friend WithEvents Lbl_CP_Edge As System.Windows.Forms.Label
+    Friend WithEvents Lbl_CP_TXWidth As System.Windows.Forms.Label
+    Friend WithEvents Grp_CP_CalFigures As System.Windows.Forms.GroupBox
+    Friend WithEvents Txt_CP_Contour As System.Windows.Forms.Label
+    Friend WithEvents Txt_CP_Reject As System.Windows.Forms.Label
+    Friend WithEvents Txt_CP_Detect As System.Windows.Forms.Label
+    Friend WithEvents Txt_CP_Freq As System.Windows.Forms.Label
+    Friend WithEvents Lbl_CP_Contour As System.Windows.Forms.Label
+    Friend WithEvents Lbl_CP_Freq As System.Windows.Forms.Label
+    Friend WithEvents Lbl_CP_Detect As System.Windows.Forms.Label
+    Friend WithEvents Lbl_CP_Reject As System.Windows.Forms.Label
+    Friend WithEvents Txt_CP_RefGain As System.Windows.Forms.Label
+    Friend WithEvents Txt_CP_Velocity As System.Windows.Forms.Label
+    Friend WithEvents Txt_CP_Gain As System.Windows.Forms.Label
+    Friend WithEvents Txt_CP_Zero As System.Windows.Forms.Label
+    Friend WithEvents Txt_CP_Delay As System.Windows.Forms.Label
+    Friend WithEvents Txt_CP_Range As System.Windows.Forms.Label
+    Friend WithEvents Lbl_CP_Range As System.Windows.Forms.Label
+    Friend WithEvents Lbl_CP_RefGain As System.Windows.Forms.Label
+    Friend WithEvents Lbl_CP_Delay As System.Windows.Forms.Label
+    Friend WithEvents Lbl_CP_Gain As System.Windows.Forms.Label
+    Friend WithEvents Lbl_CP_Velocity As System.Windows.Forms.Label
+    Friend WithEvents Lbl_CP_Zero As System.Windows.Forms.Label
+    Friend WithEvents Node1 As DevComponents.AdvTree.Node
+    Friend WithEvents Node2 As DevComponents.AdvTree.Node
+    Friend WithEvents Ctx_StoreDelete As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents CtxMI_Delete As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CtxItem_SavePlan As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Lbl_AVGRefType As System.Windows.Forms.Label
+    Friend WithEvents Lbl_AVGRefType_Name As System.Windows.Forms.Label
+
+#Region "Variable Declrations"
+
+    ''' <summary>
+    ''' A Const is fixed at compile time, so every use sees the same value. It cannot be changed at
+    ''' run time.
+    ''' </summary>
+    Const BScanView As Integer = 3
+
+#Region "public Declarations"
+
+    Private DFDConnected As Boolean
+    Private GridX As Integer
+    Private GridY As Integer
+
+#End Region
+
+#Region "Private Declarations"
+
+    Private ViewPortCalView As DataStructures.DFDType
+
+
+    ''' <summary>
+    ''' SelectedViewPort and ViewPortinFocus are separate fields and both start at 0. Setting one
+    ''' does not change the other.
+    ''' </summary>
+    Private SelectedViewPort As Integer
+
+#End Region
+
+#End Region
+
+    'internally used enumerations for holding information about which Alog/Panel Display Tabs have been created
+    Enum T_Alog_Tabs
+        ''' <summary>
+        ''' Members are numbered from 0 in declaration order, so Tab_Gate1 is 0 and Tab_TX is 12.
+        ''' Inserting or reordering a member shifts every later value and changes the meaning of any
+        ''' integer that is stored or compared in place of these names.
+        ''' </summary>
+        Tab_Gate1 = 0
+        Tab_IFT
+        Tab_Gate2
+        Tab_Measurement
+        Tab_Cal
+        ''' <summary>
+        ''' Tab_AVG is 5 here but 9 in T_Panal_Tabs. The two enums share the name only, so an
+        ''' integer taken from one does not name the same tab in the other.
+        ''' </summary>
+        Tab_AVG
+        Tab_TCG
+        Tab_AGC
+        Tab_DAC
+        Tab_UT
+        Tab_API
+        Tab_Notes
+        Tab_TX
+    End Enum
+
+    Enum T_Panal_Tabs
+        ''' <summary>
+        ''' Numbered 0 to 9 in declaration order, so tab_TestDetails is 0 and Tab_AVG is 9. Adding a
+        ''' member anywhere but the end renumbers the members after it.
+        ''' </summary>
+        tab_TestDetails = 0
+        Tab_Gate
+        Tab_Gate_ifg
+        tab_gate2
+        tab_meas
+        Tab_panel_measurment
+        Tab_Tx_Figures
+        Tab_Cal_Figures
+        Tab_AWS
+        Tab_AVG
+    End Enum
+
+    Private LabelsStruct As DataStructures.DFDType
+    Private BScanLabelsStruct As DataStructures.DFDType
+    ''' <summary>
+    ''' An enum field starts at 0, which is Tab_Gate1. An unassigned state therefore cannot be told
+    ''' apart from one explicitly set to Tab_Gate1.
+    ''' </summary>
+    Private AlogTabState As Frm_Waveform.T_Alog_Tabs
+    ''' <summary>
+    ''' This starts at 0, which is tab_TestDetails. A freshly created form and one that has stored
+    ''' tab_TestDetails look the same.
+    ''' </summary>
+    Private PanelTabState As Frm_Waveform.T_Panal_Tabs
+
+End Class
