@@ -87,47 +87,7 @@ Partial Public Class Frm_Waveform
 #End Region
 
     'internally used enumerations for holding information about which Alog/Panel Display Tabs have been created
-    Enum T_Alog_Tabs
-        ''' <summary>
-        ''' Members are numbered from 0 in declaration order, so Tab_Gate1 is 0 and Tab_TX is 12.
-        ''' Inserting or reordering a member shifts every later value and changes the meaning of any
-        ''' integer that is stored or compared in place of these names.
-        ''' </summary>
-        Tab_Gate1 = 0
-        Tab_IFT
-        Tab_Gate2
-        Tab_Measurement
-        Tab_Cal
-        ''' <summary>
-        ''' Tab_AVG is 5 here but 9 in T_Panal_Tabs. The two enums share the name only, so an
-        ''' integer taken from one does not name the same tab in the other.
-        ''' </summary>
-        Tab_AVG
-        Tab_TCG
-        Tab_AGC
-        Tab_DAC
-        Tab_UT
-        Tab_API
-        Tab_Notes
-        Tab_TX
-    End Enum
 
-    Enum T_Panal_Tabs
-        ''' <summary>
-        ''' Numbered 0 to 9 in declaration order, so tab_TestDetails is 0 and Tab_AVG is 9. Adding a
-        ''' member anywhere but the end renumbers the members after it.
-        ''' </summary>
-        tab_TestDetails = 0
-        Tab_Gate
-        Tab_Gate_ifg
-        tab_gate2
-        tab_meas
-        Tab_panel_measurment
-        Tab_Tx_Figures
-        Tab_Cal_Figures
-        Tab_AWS
-        Tab_AVG
-    End Enum
 
     Private LabelsStruct As DataStructures.DFDType
     Private BScanLabelsStruct As DataStructures.DFDType

@@ -1,0 +1,116 @@
+Imports System.Reflection
+Imports System.Threading
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Runs the program's forms on one user-interface thread, as the program does, and answers the
+''' message boxes and file dialogs they open.
+''' </summary>
+Public Module TestUI
+
+    Private ReadOnly Ready As New ManualResetEvent(False)
+    Private Marshaller As Control
+    Private ReadOnly Answers As New Queue(Of Object)
+
+    ''' <summary>The text of each message box shown, in order.</summary>
+    Public ReadOnly Messages As New List(Of String)
+
+    ''' <summary>Runs Action on the user-interface thread and waits for it; its exception is rethrown.</summary>
+    Public Sub Run(ByVal Action As Action)
+        Start()
+        Dim Failure As Exception = Nothing
+        Marshaller.Invoke(Sub()
+                              Try
+                                  Action()
+                              Catch ex As Exception
+                                  Failure = ex
+                              End Try
+                          End Sub)
+        If Failure IsNot Nothing Then Throw New Exception(Failure.Message, Failure)
+    End Sub
+
+    ''' <summary>
+    ''' Queues the answers for the next message boxes (a DialogResult) and file or folder dialogs (a
+    ''' path, or Nothing to cancel), in the order they appear.
+    ''' </summary>
+    Public Sub Answer(ByVal ParamArray Replies() As Object)
+        SyncLock Answers
+            For Each Reply As Object In Replies
+                Answers.Enqueue(Reply)
+            Next
+        End SyncLock
+    End Sub
+
+    ''' <summary>The main window, shown as the program shows it at start.</summary>
+    Public Function MainWindow() As Frm_MainContainer
+        Dim Main As Frm_MainContainer = Nothing
+        Run(Sub()
+                Main = Global.SDMS.My.MyProject.Forms.Frm_MainContainer
+                If Not Main.Visible Then Main.Show()
+            End Sub)
+        Return Main
+    End Function
+
+    Private Sub Start()
+        SyncLock Answers
+            If Marshaller IsNot Nothing Then Return
+            Dim UiThread As New Thread(AddressOf UiLoop) With {.IsBackground = True}
+            UiThread.SetApartmentState(ApartmentState.STA)
+            UiThread.Start()
+            Ready.WaitOne()
+        End SyncLock
+    End Sub
+
+    Private Sub UiLoop()
+        Marshaller = New Control
+        Marshaller.CreateControl()
+        Dim Closer As New Windows.Forms.Timer With {.Interval = 100}
+        AddHandler Closer.Tick, AddressOf CloseDialogs
+        Closer.Start()
+        Ready.Set()
+        Application.Run()
+    End Sub
+
+    ''' <summary>Answers each open message box or file dialog with the next queued reply.</summary>
+    Private Sub CloseDialogs(ByVal sender As Object, ByVal e As EventArgs)
+        For Each Dialog As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            Dim Kind As String = Dialog.GetType().Name
+            If Kind <> "MessageBoxForm" AndAlso Kind <> "DialogForm" Then Continue For
+            If Not Dialog.Visible Then Continue For
+            Dim Reply As Object = Nothing
+            SyncLock Answers
+                If Answers.Count > 0 Then Reply = Answers.Dequeue()
+            End SyncLock
+            If Kind = "MessageBoxForm" Then
+                Messages.Add(CStr(Field(Dialog, "msgbox_text")))
+                Dialog.DialogResult = If(Reply Is Nothing, DialogResult.OK, CType(Reply, DialogResult))
+            Else
+                Dim Owner As Object = Field(Dialog, "owner")
+                If Reply Is Nothing Then
+                    Dialog.DialogResult = DialogResult.Cancel
+                ElseIf TypeOf Owner Is FileDialog Then
+                    CType(Field(Owner, "fileNameComboBox"), ComboBox).Text = CStr(Reply)
+                    CType(Field(Owner, "openSaveButton"), Button).PerformClick()
+                Else
+                    SetField(Owner, "selectedPath", CStr(Reply))
+                    Dialog.DialogResult = DialogResult.OK
+                End If
+            End If
+        Next
+    End Sub
+
+    Private Function Field(ByVal Target As Object, ByVal Name As String) As Object
+        Dim Type As Type = Target.GetType()
+        Do
+            Dim Info As FieldInfo = Type.GetField(Name, BindingFlags.NonPublic Or BindingFlags.Instance)
+            If Info IsNot Nothing Then Return Info.GetValue(Target)
+            Type = Type.BaseType
+        Loop
+    End Function
+
+    Private Sub SetField(ByVal Target As Object, ByVal Name As String, ByVal Value As Object)
+        Target.GetType().GetField(Name, BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(Target, Value)
+    End Sub
+
+End Module
