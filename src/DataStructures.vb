@@ -330,10 +330,16 @@ Public Module DataStructures
     Private Function BlankBScans(ByVal Upper As Integer) As T_BScanStore()
         Dim Records(Upper) As T_BScanStore
         For Index As Integer = 0 To Upper
-            Records(Index) = BScanUnitNames
-            Records(Index).GATE = CType(BScanUnitNames.GATE.Clone(), GATEType())
+            Records(Index) = BlankBScan()
         Next
         Return Records
+    End Function
+
+    ''' <summary>A blank, invalid B-scan carrying every caption.</summary>
+    Public Function BlankBScan() As T_BScanStore
+        Dim Record As T_BScanStore = BScanUnitNames
+        Record.GATE = CType(BScanUnitNames.GATE.Clone(), GATEType())
+        Return Record
     End Function
 
 #End Region
@@ -401,7 +407,9 @@ Public Module DataStructures
     ''' declaration order, with its name such as "CAL.Range" or "GATE(1).Start", and stores what it
     ''' returns. Returns the changed record.
     ''' </summary>
-    Public Function MapSettings(ByVal Record As Object, ByVal Map As SettingMap, Optional ByVal Prefix As String = "") As Object
+    Public Function MapSettings(ByVal Record As ValueType, ByVal Map As SettingMap, Optional ByVal Prefix As String = "") As ValueType
+        ' Record is typed ValueType, not Object, so that passing it on does not copy the boxed
+        ' record and SetValue changes the record that is returned.
         For Each Field As FieldInfo In Record.GetType().GetFields()
             Dim Name As String = Prefix & Field.Name
             If Field.FieldType Is GetType(SettingType) Then
@@ -410,11 +418,11 @@ Public Module DataStructures
                 Dim Items As Array = CType(Field.GetValue(Record), Array)
                 If Items IsNot Nothing Then
                     For Index As Integer = 0 To Items.Length - 1
-                        Items.SetValue(MapSettings(Items.GetValue(Index), Map, Name & "(" & Index & ")."), Index)
+                        Items.SetValue(MapSettings(CType(Items.GetValue(Index), ValueType), Map, Name & "(" & Index & ")."), Index)
                     Next
                 End If
             ElseIf Field.FieldType.IsValueType AndAlso Not Field.FieldType.IsPrimitive Then
-                Field.SetValue(Record, MapSettings(Field.GetValue(Record), Map, Name & "."))
+                Field.SetValue(Record, MapSettings(CType(Field.GetValue(Record), ValueType), Map, Name & "."))
             End If
         Next
         Return Record

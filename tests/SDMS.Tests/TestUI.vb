@@ -42,6 +42,23 @@ Public Module TestUI
         End SyncLock
     End Sub
 
+    ''' <summary>The program's forms, as it reaches them.</summary>
+    Friend Function Forms() As Global.SDMS.My.MyProject.MyForms
+        Return Global.SDMS.My.MyProject.Forms
+    End Function
+
+    ''' <summary>A file of tests/data, copied beside the tests.</summary>
+    Public Function DataFile(ByVal Name As String) As String
+        Return Path.Combine(Path.GetDirectoryName(Reflection.Assembly.GetExecutingAssembly().Location), "data", Name)
+    End Function
+
+    ''' <summary>A new empty folder for the files a test writes.</summary>
+    Public Function NewFolder() As String
+        Dim Folder As String = Path.Combine(Path.GetTempPath(), "sdms-tests", Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(Folder)
+        Return Folder
+    End Function
+
     ''' <summary>The main window, shown as the program shows it at start.</summary>
     Public Function MainWindow() As Frm_MainContainer
         Dim Main As Frm_MainContainer = Nothing
@@ -90,8 +107,9 @@ Public Module TestUI
                 If Reply Is Nothing Then
                     Dialog.DialogResult = DialogResult.Cancel
                 ElseIf TypeOf Owner Is FileDialog Then
+                    ' Clicked after this tick ends, so that a message box the click opens is answered too.
                     CType(Field(Owner, "fileNameComboBox"), ComboBox).Text = CStr(Reply)
-                    CType(Field(Owner, "openSaveButton"), Button).PerformClick()
+                    Marshaller.BeginInvoke(New Action(AddressOf CType(Field(Owner, "openSaveButton"), Button).PerformClick))
                 Else
                     SetField(Owner, "selectedPath", CStr(Reply))
                     Dialog.DialogResult = DialogResult.OK
