@@ -42,31 +42,67 @@ Public Module DataFiles
 
         ReInitialise_PCDataFileStruct(Slot, 4)
         Dim Counts As New Dictionary(Of String, Integer) From {{"[Panel]", 0}, {"[Alog]", 0}, {"[BScan]", 0}}
+        ReadRecords(Lines.Skip(1), Sub(Kind As String, Values As Dictionary(Of String, String))
+                                       Counts(Kind) += 1
+                                       Select Case Kind
+                                           Case "[Panel]"
+                                               If Counts(Kind) <= MaxPanels Then PCDataFile(Slot).Panels(Counts(Kind)) = RecordFromValues(Values)
+                                           Case "[Alog]"
+                                               If Counts(Kind) <= MaxAlogs Then PCDataFile(Slot).Alogs(Counts(Kind)) = RecordFromValues(Values)
+                                           Case "[BScan]"
+                                               If Counts(Kind) <= MaxBScans Then PCDataFile(Slot).DFDBScan(Counts(Kind)) = BScanFromValues(Values)
+                                       End Select
+                                   End Sub)
+
+        PCDataFile(Slot).IsLoaded = True
+        ' The program takes the name after the last backslash as the file's name, as on Windows.
+        PCDataFile(Slot).Filename = FileName.Replace("/"c, "\"c)
+    End Sub
+
+    ''' <summary>
+    ''' The first panel or alog record in Text, such as the instrument sends for one of its stores, or
+    ''' a blank, invalid record when Text holds none.
+    ''' </summary>
+    Public Function RecordFromText(ByVal Text As String) As DFDType
+        Dim Record As DFDType
+        InitialiseDFDTypeStruct(Record)
+        ReadRecords(TextLines(Text), Sub(Kind As String, Values As Dictionary(Of String, String))
+                                         If Not Record.IsValid AndAlso Kind <> "[BScan]" Then Record = RecordFromValues(Values)
+                                     End Sub)
+        Return Record
+    End Function
+
+    ''' <summary>The first B-scan record in Text, or a blank, invalid B-scan when Text holds none.</summary>
+    Public Function BScanFromText(ByVal Text As String) As T_BScanStore
+        Dim Record As T_BScanStore = BlankBScan()
+        ReadRecords(TextLines(Text), Sub(Kind As String, Values As Dictionary(Of String, String))
+                                         If Not Record.IsValid AndAlso Kind = "[BScan]" Then Record = BScanFromValues(Values)
+                                     End Sub)
+        Return Record
+    End Function
+
+    Private Function TextLines(ByVal Text As String) As String()
+        Return Text.Split({vbCrLf, vbCr, vbLf}, StringSplitOptions.None)
+    End Function
+
+    ''' <summary>
+    ''' Walks the records in Lines: for each, from its "[Panel]", "[Alog]" or "[BScan]" line to its
+    ''' "[End]" line, calls Found with its kind and its values by name.
+    ''' </summary>
+    Private Sub ReadRecords(ByVal Lines As IEnumerable(Of String), ByVal Found As Action(Of String, Dictionary(Of String, String)))
         Dim Kind As String = ""
         Dim Values As New Dictionary(Of String, String)
-        For Each Line As String In Lines.Skip(1)
-            If Counts.ContainsKey(Line) Then
+        For Each Line As String In Lines
+            If Line = "[Panel]" OrElse Line = "[Alog]" OrElse Line = "[BScan]" Then
                 Kind = Line
                 Values.Clear()
             ElseIf Line = "[End]" AndAlso Kind <> "" Then
-                Counts(Kind) += 1
-                Select Case Kind
-                    Case "[Panel]"
-                        If Counts(Kind) <= MaxPanels Then PCDataFile(Slot).Panels(Counts(Kind)) = RecordFromValues(Values)
-                    Case "[Alog]"
-                        If Counts(Kind) <= MaxAlogs Then PCDataFile(Slot).Alogs(Counts(Kind)) = RecordFromValues(Values)
-                    Case "[BScan]"
-                        If Counts(Kind) <= MaxBScans Then PCDataFile(Slot).DFDBScan(Counts(Kind)) = BScanFromValues(Values)
-                End Select
+                Found(Kind, Values)
                 Kind = ""
             ElseIf Kind <> "" AndAlso Line.Contains("=") Then
                 Values(Line.Substring(0, Line.IndexOf("="c))) = Line.Substring(Line.IndexOf("="c) + 1)
             End If
         Next
-
-        PCDataFile(Slot).IsLoaded = True
-        ' The program takes the name after the last backslash as the file's name, as on Windows.
-        PCDataFile(Slot).Filename = FileName.Replace("/"c, "\"c)
     End Sub
 
     ''' <summary>Appends one panel or alog record to FileName, starting the file when it is new.</summary>

@@ -20,6 +20,7 @@ Partial Class Frm_SDMS3HomePage
         Me.Lbl_Title = New System.Windows.Forms.Label
         Me.Btn_Connect = New DevComponents.DotNetBar.ButtonX
         Me.Btn_Transfer = New DevComponents.DotNetBar.ButtonX
+        Me.Btn_TransferPlans = New DevComponents.DotNetBar.ButtonX
         Me.Btn_Waveforms = New DevComponents.DotNetBar.ButtonX
         Me.Btn_InspectionPlans = New DevComponents.DotNetBar.ButtonX
         Me.Btn_InspectionData = New DevComponents.DotNetBar.ButtonX
@@ -34,6 +35,7 @@ Partial Class Frm_SDMS3HomePage
         Me.Pnl_Background.Controls.Add(Me.Lbl_Title)
         Me.Pnl_Background.Controls.Add(Me.Btn_Connect)
         Me.Pnl_Background.Controls.Add(Me.Btn_Transfer)
+        Me.Pnl_Background.Controls.Add(Me.Btn_TransferPlans)
         Me.Pnl_Background.Controls.Add(Me.Btn_Waveforms)
         Me.Pnl_Background.Controls.Add(Me.Btn_InspectionPlans)
         Me.Pnl_Background.Controls.Add(Me.Btn_InspectionData)
@@ -51,7 +53,7 @@ Partial Class Frm_SDMS3HomePage
         Me.Lbl_Title.Name = "Lbl_Title"
         Me.Lbl_Title.Text = "SDMS - choose what to do"
         '
-        'Buttons, two columns of four
+        'Buttons, two columns
         '
         Me.Btn_Connect.Location = New System.Drawing.Point(40, 70)
         Me.Btn_Connect.Name = "Btn_Connect"
@@ -85,6 +87,10 @@ Partial Class Frm_SDMS3HomePage
         Me.Btn_Licence.Name = "Btn_Licence"
         Me.Btn_Licence.Size = New System.Drawing.Size(260, 60)
         Me.Btn_Licence.Text = "Licence key"
+        Me.Btn_TransferPlans.Location = New System.Drawing.Point(40, 350)
+        Me.Btn_TransferPlans.Name = "Btn_TransferPlans"
+        Me.Btn_TransferPlans.Size = New System.Drawing.Size(260, 60)
+        Me.Btn_TransferPlans.Text = "Transfer inspection plans"
         '
         'Frm_SDMS3HomePage
         '
@@ -103,6 +109,7 @@ Partial Class Frm_SDMS3HomePage
     Friend WithEvents Lbl_Title As System.Windows.Forms.Label
     Friend WithEvents Btn_Connect As DevComponents.DotNetBar.ButtonX
     Friend WithEvents Btn_Transfer As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents Btn_TransferPlans As DevComponents.DotNetBar.ButtonX
     Friend WithEvents Btn_Waveforms As DevComponents.DotNetBar.ButtonX
     Friend WithEvents Btn_InspectionPlans As DevComponents.DotNetBar.ButtonX
     Friend WithEvents Btn_InspectionData As DevComponents.DotNetBar.ButtonX

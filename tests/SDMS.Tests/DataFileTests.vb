@@ -20,7 +20,7 @@ Public Class DataFileTests
     End Sub
 
     ''' <summary>Every setting, note and sample of a slot's valid records, as text.</summary>
-    Private Shared Function Contents(ByVal Slot As Integer) As List(Of String)
+    Friend Shared Function Contents(ByVal Slot As Integer) As List(Of String)
         Dim Lines As New List(Of String)
         Dim Add As SettingMap = Function(Name As String, Setting As SettingType)
                                     Lines.Add(Name & "=" & Setting.Value)

@@ -89,11 +89,15 @@ Public Module TestUI
         Application.Run()
     End Sub
 
-    ''' <summary>Answers each open message box or file dialog with the next queued reply.</summary>
+    ''' <summary>
+    ''' Answers each open message box, file dialog or dialog of the program with the next queued
+    ''' reply; the program's dialog gets the reply typed into its combo, then its accept button clicked.
+    ''' </summary>
     Private Sub CloseDialogs(ByVal sender As Object, ByVal e As EventArgs)
         For Each Dialog As Form In Application.OpenForms.Cast(Of Form)().ToList()
             Dim Kind As String = Dialog.GetType().Name
-            If Kind <> "MessageBoxForm" AndAlso Kind <> "DialogForm" Then Continue For
+            Dim Own As Boolean = Dialog.Modal AndAlso Dialog.AcceptButton IsNot Nothing AndAlso Kind <> "MessageBoxForm" AndAlso Kind <> "DialogForm"
+            If Kind <> "MessageBoxForm" AndAlso Kind <> "DialogForm" AndAlso Not Own Then Continue For
             If Not Dialog.Visible Then Continue For
             Dim Reply As Object = Nothing
             SyncLock Answers
@@ -102,6 +106,13 @@ Public Module TestUI
             If Kind = "MessageBoxForm" Then
                 Messages.Add(CStr(Field(Dialog, "msgbox_text")))
                 Dialog.DialogResult = If(Reply Is Nothing, DialogResult.OK, CType(Reply, DialogResult))
+            ElseIf Own Then
+                If Reply Is Nothing Then
+                    Dialog.DialogResult = DialogResult.Cancel
+                Else
+                    Dialog.Controls.OfType(Of ComboBox)().First().Text = CStr(Reply)
+                    Dialog.AcceptButton.PerformClick()
+                End If
             Else
                 Dim Owner As Object = Field(Dialog, "owner")
                 If Reply Is Nothing Then

@@ -966,6 +966,12 @@ Namespace My.Resources
             End Get
         End Property
 
+        Friend ReadOnly Property RS_PortOpenError() As String
+            Get
+                Return ResourceManager.GetString("RS_PortOpenError", resourceCulture)
+            End Get
+        End Property
+
         Friend ReadOnly Property RS_Positive() As String
             Get
                 Return ResourceManager.GetString("RS_Positive", resourceCulture)
