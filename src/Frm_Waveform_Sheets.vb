@@ -1,4 +1,3 @@
-Imports System.Windows
 Imports System
 Imports System.Drawing
 Imports System.Drawing.Bitmap
