@@ -198,13 +198,49 @@ Public Module DataStructures
         Dim Modeltype As Integer
     End Structure
 
+    ''' <summary>A thickness inspection plan's settings, as the plan wizard's pages hold them.</summary>
     Public Structure ISP_SettingsType
         Dim Location_ID As String
+        Dim Location_Notes As String
+        ''' <summary>0 is a 1D plan (one column), 1 a 2D plan.</summary>
+        Dim GridMode As Integer
+        Dim Rows As Integer
+        Dim Columns As Integer
+        Dim Sheets As Integer
+        ''' <summary>0 moves along a row first, 1 down a column first.</summary>
+        Dim IncrementMode As Integer
+        ''' <summary>What each reading keeps: 0 thickness only, 1 with calibration, 2 with A-scan, 3 with B-scan.</summary>
+        Dim StoreMode As Integer
+        Dim AlarmsOn As Boolean
+        Dim AlarmMin As Double
+        Dim AlarmMax As Double
+        ''' <summary>0 long press, 1 always ask.</summary>
+        Dim NotesMode As Integer
+        Dim PreviousReadings As Boolean
+        Dim SequenceTest As Boolean
+        ''' <summary>How many thickness measurements are taken at each location.</summary>
+        Dim ThicknessMeasurements As Integer
+        Dim Notes() As String
+        Dim RowLabels() As String
+        Dim ColumnLabels() As String
+        Dim SheetNames() As String
     End Structure
 
+    ''' <summary>A reading: its thickness (blank until taken) and, when stored with one, its A-scan samples.</summary>
+    Public Structure T_Reading
+        Dim Value As String
+        Dim WaveData As String
+    End Structure
+
+    ''' <summary>
+    ''' A plan with its readings. Readings and PreviousReadings have a row for each row of each
+    ''' sheet (sheet * Rows + row) and in it a value for each column.
+    ''' </summary>
     Public Structure T_InspectionPlan
         Dim IsValid As Boolean
         Dim ISP_Settings As ISP_SettingsType
+        Dim Readings()() As T_Reading
+        Dim PreviousReadings()() As String
     End Structure
 
     ''' <summary>The record kinds that SaveToTextFile writes.</summary>

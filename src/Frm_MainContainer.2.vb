@@ -82,6 +82,13 @@ Partial Public Class Frm_MainContainer
         ' calls CurrentDisplayed.Hide() first.
         CurrentDisplayed = Frm_SDMS3HomePage
         Set_CmbLanguage_State()
+        ' The plan wizard's confirm button and cancel buttons run this form's plan handlers.
+        AddHandler Frm_InspectionPlan.Btn_ConfirmPlan.Click, AddressOf Btn_ConfirmPlan_Click
+        For Each Cancel As Control In New Control() {Frm_InspectionPlan.Btn_Wzr_IPSettings_Cancel, Frm_InspectionPlan.Btn_Wrz_Notes_Cancel,
+                                                     Frm_InspectionPlan.Btn_Wzr_Custom_Cancel, Frm_InspectionPlan.Btn_Wrz_Previous_Cancel,
+                                                     Frm_InspectionPlan.Btn_Wrz_IP_Cancel}
+            AddHandler Cancel.Click, AddressOf Btn_ClearPlan_Click
+        Next
 
         Frm_SDMS3HomePage.Show()
     End Sub

@@ -348,6 +348,10 @@ Partial Public Class Frm_MainContainer
 
     End Sub
 
+    Private Sub Btn_ImportSonatest_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_ImportSonatest.Click
+        Frm_InspectionPlan.Open_InspectionData(1)
+    End Sub
+
     Private Sub RTab_NumThickness_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RTab_Thickness.Click
         Call RTab_NumThickness_display()
     End Sub

@@ -7,7 +7,6 @@ Public Class DataFileTests
                        ReInitialise_PCData()
                        Main.RTab_Waveforms_display()
                    End Sub)
-        TestUI.Messages.Clear()
     End Sub
 
     Private Function Waveform() As Frm_Waveform

@@ -42,7 +42,7 @@ Public Module TestUI
         End SyncLock
     End Sub
 
-    ''' <summary>The program's forms, as it reaches them.</summary>
+    ''' <summary>The program's forms, as it reaches them (call it on the user-interface thread: each thread has its own).</summary>
     Friend Function Forms() As Global.SDMS.My.MyProject.MyForms
         Return Global.SDMS.My.MyProject.Forms
     End Function
@@ -59,9 +59,13 @@ Public Module TestUI
         Return Folder
     End Function
 
-    ''' <summary>The main window, shown as the program shows it at start.</summary>
+    ''' <summary>The main window, shown as the program shows it at start; a new test's messages and answers start empty.</summary>
     Public Function MainWindow() As Frm_MainContainer
         Dim Main As Frm_MainContainer = Nothing
+        SyncLock Answers
+            Answers.Clear()
+        End SyncLock
+        Messages.Clear()
         Run(Sub()
                 Main = Global.SDMS.My.MyProject.Forms.Frm_MainContainer
                 If Not Main.Visible Then Main.Show()
