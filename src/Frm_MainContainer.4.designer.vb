@@ -223,7 +223,7 @@ Partial Class Frm_MainContainer
         '
         'Frm_MainContainer
         '
-        Me.ClientSize = New System.Drawing.Size(1024, 740)
+        Me.ClientSize = New System.Drawing.Size(1024, 768)
         Me.Controls.Add(Me.Pnl_SDMS3MainControl)
         Me.Controls.Add(Me.Rib_MainMenu)
         Me.Name = "Frm_MainContainer"

@@ -46,7 +46,7 @@ Partial Public Class Frm_Waveform
     Private CurveLabelX As Integer = 500
     Private WordAvailable As Boolean = False
     Private DuelModeActive As Boolean = False
-    Private CurrentViewMode As Integer = 1
+    Private CurrentViewMode As Integer = 0
     ''' <summary>
     ''' VB array bounds are upper indices, so this holds seven entries, 0 to 6, as does BScanViews.
     ''' </summary>

@@ -279,6 +279,7 @@ Partial Public Class Frm_Waveform
                                     SearchTerm = j * Interval + i & " - " & "Panel " & j * Interval + i
                                     RootNode.Tag = index & "," & j * Interval + i 'stores the file number and associated panel number
                                 End If
+                                RootNode.Text = SearchTerm
 
                                 RootNode.ImageIndex = 1 'Sets the icon type for valid panels
 
@@ -547,8 +548,8 @@ Partial Public Class Frm_Waveform
     End Sub
 
     ''' <summary>
-    ''' Paints nothing unless the A-scan display (0) is selected. In panel view, every viewport
-    ''' draws viewport 1's data.
+    ''' The A-scan display (0) paints the viewport's record, the B-scan display (1) the B-scan
+    ''' chosen in the B-scan tree. In panel view, every viewport draws viewport 1's data.
     ''' </summary>
     Private Sub Refresh_Viewport(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs, ByVal Index As Integer)
         Dim DFDDisplayed As Object
@@ -569,6 +570,8 @@ Partial Public Class Frm_Waveform
                 ' T_BScanStore) is chosen at run time from the stored value.
                 DisplayData(sender, e, DFDDisplayed)
             End If
+        ElseIf CurrentScanDisplay = 1 Then 'B-Scan
+            DisplayData(sender, e, BScanViews(ID))
         End If
 
     End Sub

@@ -329,6 +329,8 @@ Partial Class Frm_Waveform
         For Each Tab As DevComponents.DotNetBar.TabItem In New DevComponents.DotNetBar.TabItem() {Me.TAB_NOTES, Me.TAB_CAL, Me.TAB_TX, Me.TAB_MEA, Me.TAB_GATES, Me.TAB_AVG, Me.TAB_DAC, Me.TAB_AWS, Me.TAB_TCG, Me.TAB_AGC, Me.TAB_UTLS, Me.TAB_BEA, Me.TAB_API, Me.TAB_PANELCAL}
             Me.Tab_CalibrationData.Tabs.Add(Tab)
         Next
+        Me.TAB_AGC.Visible = False
+        Me.TAB_PANELCAL.Visible = False
         '
         'Notes tab
         '

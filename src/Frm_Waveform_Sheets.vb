@@ -183,6 +183,9 @@ Partial Public Class Frm_Waveform
         'Load Selected BScan to a display 
         If Trv_BScans.SelectedNode.Tag <> Nothing Then
             SelectedNode = Trv_BScans.SelectedNode.Tag
+            ' The tree tags each B-scan "file,B-scan", e.g. "1,3" for B-scan 3 of file 1.
+            Dim DFDBScan() As T_BScanStore = PCDataFile(CInt(Split(SelectedNode, ",")(0))).DFDBScan
+            SelectedNode = Split(SelectedNode, ",")(1)
             If DFDBScan(SelectedNode).IsValid = True Then
                 If DuelModeActive = False Then
                     ' Outside dual mode a B-scan always loads into viewport 1, and only this path

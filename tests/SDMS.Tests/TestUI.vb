@@ -59,6 +59,19 @@ Public Module TestUI
         Return Folder
     End Function
 
+    ''' <summary>
+    ''' Drops the file tree item Item (such as "A,1,1") on the waveform screen at Point of the screen
+    ''' form, as a drag from the tree ends: Frm_Waveform_DragDrop takes the item from SelectedNode
+    ''' and the viewport from the point, given in screen coordinates as it reckons them.
+    ''' </summary>
+    Friend Sub DropOnWaveform(ByVal Item As String, ByVal Point As Drawing.Point)
+        Dim Screen As Frm_Waveform = Forms().Frm_Waveform
+        Dim Origin As Drawing.Point = Forms().Frm_MainContainer.DesktopLocation
+        Screen.Set_SelectedNode(Item)
+        Dim Drop As New DragEventArgs(New DataObject(Item), 0, Origin.X + Point.X, Origin.Y + 136 + Point.Y, DragDropEffects.Copy, DragDropEffects.Copy)
+        GetType(Form).GetMethod("OnDragDrop", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Screen, New Object() {Drop})
+    End Sub
+
     ''' <summary>The main window, shown as the program shows it at start; a new test's messages and answers start empty.</summary>
     Public Function MainWindow() As Frm_MainContainer
         Dim Main As Frm_MainContainer = Nothing

@@ -1,0 +1,133 @@
+Imports System.Drawing
+
+Public Class WaveformTests
+
+    Private ReadOnly Main As Frm_MainContainer = TestUI.MainWindow()
+    Private Screen As Frm_Waveform
+
+    Public Sub New()
+        TestUI.Run(Sub()
+                       ReInitialise_PCData()
+                       ReadDatafromFile(TestUI.DataFile("example.dfd"), 1)
+                       Main.RTab_Waveforms_display()
+                       Screen = TestUI.Forms().Frm_Waveform
+                       Main.Btn_AScanView.RaiseClick()
+                       Screen.Btn_Alog_Panel.RaiseClick()
+                   End Sub)
+    End Sub
+
+    ''' <summary>How many pixels of the viewport have the colour, as it paints itself.</summary>
+    Private Shared Function Pixels(ByVal Viewport As PictureBox, ByVal Colour As Color) As Integer
+        Using Image As New Bitmap(Viewport.Width, Viewport.Height)
+            Viewport.DrawToBitmap(Image, New Rectangle(0, 0, Viewport.Width, Viewport.Height))
+            Return Enumerable.Range(0, Image.Width * Image.Height).Count(Function(i) Image.GetPixel(i Mod Image.Width, i \ Image.Width).ToArgb() = Colour.ToArgb())
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub RecordsDroppedOnViewportOneAreDrawnWithTheirSettings()
+        TestUI.Run(Sub()
+                       TestUI.DropOnWaveform("A,1,1", New Point(300, 200))
+                       Assert.True(Pixels(Screen.PictureBox1, Color.Lime) > 100)
+                       Assert.True(Pixels(Screen.PictureBox1, Color.Yellow) > 100)
+                       Assert.Equal({"100.0", "Full Rectification", "On", "20", "DAC & -6/-12dB"},
+                                    {Screen.Lbl_Range.Text, Screen.Lbl_Detect.Text, Screen.Lbl_G1_State.Text, Screen.Lbl_G1_Start.Text, Screen.Lbl_DAC_CurveSelect.Text})
+                       Assert.Equal("Weld A1", Screen.Txt_Label.Text)
+                       Assert.True(Screen.TAB_DAC.Visible AndAlso Screen.TAB_GATES.Visible)
+                       Assert.False(Screen.TAB_AVG.Visible)
+                       TestUI.DropOnWaveform("A,1,2", New Point(300, 200))
+                       Assert.False(Screen.TAB_DAC.Visible)
+                       Assert.Equal(0, Pixels(Screen.PictureBox1, Color.Yellow))
+                       TestUI.DropOnWaveform("P,1,2", New Point(300, 200))
+                       Assert.Equal("Plate scan", Screen.Txt_Label.Text)
+                       TestUI.DropOnWaveform("B,1,1", New Point(300, 200))
+                       Assert.True(Pixels(Screen.PictureBox1, Color.SlateGray) > 1000)
+                       Assert.Equal("Corrosion map 1", Screen.Txt_Label.Text)
+                       TestUI.DropOnWaveform("A,1,3", New Point(100, 200))
+                       Assert.Equal("Corrosion map 1", Screen.Txt_Label.Text)
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub OnlyTheNotesCalibrationTransmitterAndMeasurementTabsShowAtFirst()
+        TestUI.Run(Sub()
+                       Using Fresh As New Frm_Waveform
+                           Fresh.Show()
+                           Dim Shown = Fresh.Tab_CalibrationData.Tabs.Cast(Of DevComponents.DotNetBar.TabItem)().Where(Function(Tab) Tab.Visible)
+                           Assert.Equal({"TAB_NOTES", "TAB_CAL", "TAB_TX", "TAB_MEA"}, Shown.Select(Function(Tab) Tab.Name))
+                       End Using
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PanelsViewAndBackToAlogs()
+        TestUI.Run(Sub()
+                       TestUI.DropOnWaveform("P,1,1", New Point(300, 200))
+                       Screen.Btn_Panels_Panel.RaiseClick()
+                       Assert.Equal(New Size(301, 236), Screen.PictureBox1.Size)
+                       Assert.True(Screen.TAB_PANELCAL.Visible)
+                       Assert.False(Screen.TAB_CAL.Visible)
+                       Assert.Equal("1 - Weld A reference", Screen.Atv_Panels.Nodes(0).Nodes(0).Nodes(0).Text)
+                       Assert.Equal("40.0", Screen.Txt_CP_Gain.Text)
+                       Screen.Btn_Alog_Panel.RaiseClick()
+                       Assert.Equal(New Size(602, 472), Screen.PictureBox1.Size)
+                       Assert.True(Screen.TAB_CAL.Visible)
+                       Assert.False(Screen.TAB_PANELCAL.Visible)
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TheBScanTreeShowsTheChosenBScan()
+        TestUI.Run(Sub()
+                       Ref_Info_DFD.Modeltype = 5
+                       Main.Set_DFDConnected_State(True)
+                       Screen.PerformLayout()
+                       Assert.True(Screen.PBtn_BScans.Visible)
+                       Screen.PBtn_BScans.RaiseClick()
+                       Dim BScan = Screen.Trv_BScans.Nodes(0).Nodes(0).Nodes(1)
+                       Assert.Equal("2 - Corrosion map 2", BScan.Text)
+                       Screen.Trv_BScans.SelectedNode = BScan
+                       GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(
+                           Screen.Trv_BScans.Controls(0), New Object() {EventArgs.Empty})
+                       Assert.True(Pixels(Screen.PictureBox1, Color.SlateGray) > 1000)
+                       Assert.Equal("Corrosion map 2", Screen.Txt_Label.Text)
+                       Main.Set_DFDConnected_State(False)
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SplitAndActiveViewsMakeTheClickedViewportActive()
+        TestUI.Run(Sub()
+                       Main.Btn_SplitView.RaiseClick()
+                       Assert.True(Screen.Pic_ViewPort4.Visible)
+                       Assert.Equal(New Rectangle(529, 239, 301, 236), Screen.Pic_ViewPort4.Bounds)
+                       TestUI.DropOnWaveform("A,1,2", New Point(600, 300))
+                       TestUI.DropOnWaveform("A,1,1", New Point(300, 100))
+                       GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(
+                           Screen.Pic_ViewPort4, New Object() {EventArgs.Empty})
+                       Assert.Equal(Screen.Pic_ViewPort4.Location, Screen.Lbl_ActiveText.Location)
+                       Assert.Equal("Weld A2", Screen.Txt_Label.Text)
+                       Main.Btn_ActiveView.RaiseClick()
+                       Assert.Equal(New Rectangle(225, 0, 602, 472), Screen.Pic_ViewPort5.Bounds)
+                       Assert.Equal(New Size(150, 118), Screen.PictureBox1.Size)
+                       Assert.True(Pixels(Screen.Pic_ViewPort5, Color.Yellow) > 100)
+                       Main.Btn_CalibrationView.RaiseClick()
+                       Assert.False(Screen.Pic_ViewPort5.Visible)
+                       Assert.Equal(New Point(225, 240), Screen.Tab_CalibrationData.Location)
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TheAScanIsCopiedToTheClipboardFromItsMenu()
+        TestUI.Run(Sub()
+                       TestUI.DropOnWaveform("A,1,1", New Point(300, 200))
+                       GetType(Control).GetMethod("OnMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(
+                           Screen.PictureBox1, New Object() {New MouseEventArgs(MouseButtons.Right, 1, 10, 10, 0)})
+                       Assert.True(Screen.Ctx_Clipboard.Visible)
+                       Screen.CtxMenu_ClipboardAlog.PerformClick()
+                       Assert.True(Clipboard.ContainsImage())
+                   End Sub)
+        Assert.Equal({"AScan Copied to Clipboard"}, TestUI.Messages)
+    End Sub
+
+End Class
