@@ -658,7 +658,8 @@ Partial Public Class Frm_Waveform
         Height = PictureBox1.Height
         Dim B As New Bitmap(Width, Height)
         Try
-            filename = Application.UserAppDataPath & "\ASCANIMAGE.bmp"
+            ' Path.Combine, not a "\": Bitmap.Save takes the name as it is, even under MONO_IOMAP.
+            filename = IO.Path.Combine(Application.UserAppDataPath, "ASCANIMAGE.bmp")
             If ViewPort = 1 Then
                 PictureBox1.DrawToBitmap(B, New Rectangle(0, 0, Width, Height))
             ElseIf ViewPort = 2 Then
