@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports System.Text.RegularExpressions
 Imports DocumentFormat.OpenXml.Packaging
 Imports W = DocumentFormat.OpenXml.Wordprocessing
@@ -16,16 +15,8 @@ Public Class WordReportTests
                        ReInitialise_PCData()
                        ReadDatafromFile(TestUI.DataFile("example.dfd"), 1)
                        Main.RTab_Waveforms_display()
-                       Dim Waveform As Frm_Waveform = TestUI.Forms().Frm_Waveform
-                       Waveform.Set_SelectedNode("A,1,1")
-                       ' A drop point in screen coordinates, inside PictureBox1 as DragDrop works it out.
-                       Dim X As Integer = Main.DesktopLocation.X + Waveform.PictureBox1.Left + 10
-                       Dim Y As Integer = Main.DesktopLocation.Y + 136 + Waveform.PictureBox1.Top + 10
-                       Dim Drop As New DragEventArgs(New DataObject("A,1,1"), 0, X, Y, DragDropEffects.Copy, DragDropEffects.Copy)
-                       GetType(Control).GetMethod("OnDragDrop", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Waveform, {Drop})
-                       Waveform.PictureBox1.Refresh()
+                       TestUI.DropOnWaveform("A,1,1", New Drawing.Point(300, 200))
                    End Sub)
-        TestUI.Messages.Clear()
     End Sub
 
     ''' <summary>The text of each table row of a .docx, its cells joined by "=".</summary>
