@@ -107,7 +107,7 @@ Public Class Frm_TransferView
         Refresh_PCTreeView()
     End Sub
 
-    ''' <summary>Reads the instrument's plan collection (GIP) into DFDPlans and adds each plan to InspectionPlans.</summary>
+    ''' <summary>Reads the instrument's plan collection (GIP) into DFDPlans and adds each plan to InspectionPlans and its list.</summary>
     Private Sub Download_Plans()
         Dim Reply As String = write_com("GIP", "", False, True, 0, False, vbCr)
         Dim Serializer As New Xml.Serialization.XmlSerializer(GetType(T_InspectionPlan()))
@@ -123,6 +123,7 @@ Public Class Frm_TransferView
             InspectionPlans(Free) = Plan
             InspectionPlans(Free).IsValid = True
         Next
+        Frm_InspectionPlan.Refresh_PlanList()
     End Sub
 
     Public Sub ClearAll_DFDPanels()

@@ -142,16 +142,17 @@ Public Class InstrumentTests
 
     <Fact>
     Public Sub QuickDownloadOfPlansFillsThePlansThatAreNotValid()
-        Connect(StartInstrument(TestUI.DataFile("plans.xml")))
+        Connect(StartInstrument(TestUI.DataFile("plans.ipl")))
         TestUI.Run(Sub()
                        Redimention_InspectionPlans()
-                       InspectionPlans(0).IsValid = True
+                       InspectionPlans(0) = New T_InspectionPlan With {.IsValid = True, .Readings = New T_Reading()() {}}
                        InspectionPlans(0).ISP_Settings.Location_ID = "On the PC"
                        HomeButton("Btn_TransferPlans").PerformClick()
                        Main.Btn_QuickDownload.RaiseClick()
-                       Assert.Equal({"On the PC", "Tank 1", "Pipe 7"}, InspectionPlans.Where(Function(Plan) Plan.IsValid).Select(Function(Plan) Plan.ISP_Settings.Location_ID))
-                       Assert.Equal({"Inspection plans (2)"}, GroupNames(Transfer().Trv_DFD))
-                       Assert.Equal({"Inspection plans (3)"}, GroupNames(Transfer().Trv_PC))
+                       Assert.Equal({"On the PC", "Pipe rack 7"}, InspectionPlans.Where(Function(Plan) Plan.IsValid).Select(Function(Plan) Plan.ISP_Settings.Location_ID))
+                       Assert.Equal({"Inspection plans (1)"}, GroupNames(Transfer().Trv_DFD))
+                       Assert.Equal({"Inspection plans (2)"}, GroupNames(Transfer().Trv_PC))
+                       Assert.Equal(2, TestUI.Forms().Frm_InspectionPlan.LstView_Inspections.Items.Count)
                    End Sub)
     End Sub
 
