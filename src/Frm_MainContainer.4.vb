@@ -124,11 +124,12 @@ Partial Public Class Frm_MainContainer
         ' state is set. VB "And" does not short-circuit, so Get_DFDConnected_State runs on every
         ' removal.
         If InStr(e.DeviceName, "#FALCON#", CompareMethod.Text) > 0 And Get_DFDConnected_State() Then
-            ' The port of the removed instrument is closed, which also clears the connected flag,
-            ' before the reconnect dialog, so that a reconnect there stays connected.
+            ' The port of the removed instrument is closed first.
             Call Close_Comms(False)
             MsgBox("DFD has been disconnect - Please Re-connect", MsgBoxStyle.Exclamation)
             Frm_SDMS3HomePage.Show_Dialog_and_Connect(True)
+            ' The connected flag is cleared only after the reconnect dialog call returns.
+            Set_DFDConnected_State(False)
         End If
     End Sub
 #End Region

@@ -12,6 +12,7 @@ Public Module TestUI
     Private ReadOnly Ready As New ManualResetEvent(False)
     Private Marshaller As Control
     Private ReadOnly Answers As New Queue(Of Object)
+    Private ReadOnly Settled As New HashSet(Of Form)
 
     ''' <summary>The text of each message box shown, in order.</summary>
     Public ReadOnly Messages As New List(Of String)
@@ -116,6 +117,11 @@ Public Module TestUI
             Dim Own As Boolean = Dialog.Modal AndAlso Dialog.AcceptButton IsNot Nothing AndAlso Kind <> "MessageBoxForm" AndAlso Kind <> "DialogForm"
             If Kind <> "MessageBoxForm" AndAlso Kind <> "DialogForm" AndAlso Not Own Then Continue For
             If Not Dialog.Visible Then Continue For
+            ' A dialog is answered on the tick after the one that first sees it, once it has settled.
+            If Not Settled.Remove(Dialog) Then
+                Settled.Add(Dialog)
+                Continue For
+            End If
             Dim Reply As Object = Nothing
             SyncLock Answers
                 If Answers.Count > 0 Then Reply = Answers.Dequeue()
