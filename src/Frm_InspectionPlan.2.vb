@@ -163,7 +163,7 @@ Partial Public Class Frm_InspectionPlan
     End Sub
 
     ''' <summary>The spreadsheet letter of a 0-based column: 0 is A, 26 is AA.</summary>
-    Private Shared Function ColumnLetter(ByVal Column As Integer) As String
+    Friend Shared Function ColumnLetter(ByVal Column As Integer) As String
         Return If(Column >= 26, ColumnLetter(Column \ 26 - 1), "") & Chr(Asc("A"c) + Column Mod 26)
     End Function
 
@@ -228,7 +228,7 @@ Partial Public Class Frm_InspectionPlan
     End Function
 
     ''' <summary>Plan with its reading arrays sized to its sheets, rows and columns, keeping what they hold.</summary>
-    Private Shared Function WithReadings(ByVal Plan As T_InspectionPlan) As T_InspectionPlan
+    Friend Shared Function WithReadings(ByVal Plan As T_InspectionPlan) As T_InspectionPlan
         With Plan.ISP_Settings
             Dim RowCount As Integer = Math.Max(.Sheets, 1) * .Rows
             Dim Readings(RowCount - 1)() As T_Reading
@@ -398,11 +398,23 @@ Partial Public Class Frm_InspectionPlan
         If Plans.Length = 0 Then
             MsgBox(SavePlanWarning, MsgBoxStyle.Exclamation)
         ElseIf Dlg_SavIPPlans.ShowDialog() = DialogResult.OK Then
-            Using Writer As New StreamWriter(Dlg_SavIPPlans.FileName)
-                Call New Xml.Serialization.XmlSerializer(GetType(T_InspectionPlan())).Serialize(Writer, Plans)
-            End Using
+            WritePlanCollection(Dlg_SavIPPlans.FileName, Plans)
         End If
     End Sub
+
+    ''' <summary>Writes Plans to a plan collection file (XML of the T_InspectionPlan array).</summary>
+    Friend Shared Sub WritePlanCollection(ByVal FileName As String, ByVal Plans() As T_InspectionPlan)
+        Using Writer As New StreamWriter(FileName)
+            Call New Xml.Serialization.XmlSerializer(GetType(T_InspectionPlan())).Serialize(Writer, Plans)
+        End Using
+    End Sub
+
+    ''' <summary>The plans of a plan collection file; throws when it is not one.</summary>
+    Friend Shared Function ReadPlanCollection(ByVal FileName As String) As T_InspectionPlan()
+        Using Reader As New StreamReader(FileName)
+            Return CType(New Xml.Serialization.XmlSerializer(GetType(T_InspectionPlan())).Deserialize(Reader), T_InspectionPlan())
+        End Using
+    End Function
 
     ''' <summary>
     ''' Adds the plans of a plan collection file to those loaded; Source 1 is the thickness screen,
@@ -412,9 +424,7 @@ Partial Public Class Frm_InspectionPlan
         Dim Plans() As T_InspectionPlan
         If Dlg_OpenIPPlans.ShowDialog() <> DialogResult.OK Then Exit Sub
         Try
-            Using Reader As New StreamReader(Dlg_OpenIPPlans.FileName)
-                Plans = CType(New Xml.Serialization.XmlSerializer(GetType(T_InspectionPlan())).Deserialize(Reader), T_InspectionPlan())
-            End Using
+            Plans = ReadPlanCollection(Dlg_OpenIPPlans.FileName)
         Catch
             MsgBox(FileFormateWarning & " " & Dlg_OpenIPPlans.FileName, MsgBoxStyle.Exclamation)
             Exit Sub
@@ -431,7 +441,7 @@ Partial Public Class Frm_InspectionPlan
     End Sub
 
     ''' <summary>Stores Plan in the first unused plan and lists it; returns its index, -1 when every plan is in use.</summary>
-    Private Function AddPlan(ByVal Plan As T_InspectionPlan) As Integer
+    Friend Function AddPlan(ByVal Plan As T_InspectionPlan) As Integer
         Dim Index As Integer = FreePlan()
         If Index < 0 Then
             MsgBox(SavePlanWarning, MsgBoxStyle.Exclamation)
@@ -462,7 +472,7 @@ Partial Public Class Frm_InspectionPlan
     ''' description and alarms above a grid of the column labels, row labels and readings (previous
     ''' readings where none is taken yet), then a "Settings" sheet with a named row per setting and note.
     ''' </summary>
-    Private Function PlanWorkbook(ByVal Plan As T_InspectionPlan) As IWorkbook
+    Friend Function PlanWorkbook(ByVal Plan As T_InspectionPlan) As IWorkbook
         Dim Book As IWorkbook = Factory.GetWorkbook()
         With Plan.ISP_Settings
             For Sheet As Integer = 0 To Math.Max(.Sheets, 1) - 1
@@ -487,7 +497,7 @@ Partial Public Class Frm_InspectionPlan
                     For Col As Integer = 0 To .Columns - 1
                         Dim Reading As String = Plan.Readings(Sheet * .Rows + Row)(Col).Value
                         If Reading = "" Then Reading = Plan.PreviousReadings(Sheet * .Rows + Row)(Col)
-                        If Reading <> "" Then Cells(6 + Row, Col + 1).Value = If(IsNumeric(Reading), CObj(Val(Reading)), Reading)
+                        If Reading <> "" Then ReadingCell(Cells, Row, Col).Value = If(IsNumeric(Reading), CObj(Val(Reading)), Reading)
                     Next
                 Next
             Next
@@ -505,6 +515,11 @@ Partial Public Class Frm_InspectionPlan
             Next
         End With
         Return Book
+    End Function
+
+    ''' <summary>The cell of a plan workbook's sheet that holds the reading of a row and column of the plan.</summary>
+    Friend Shared Function ReadingCell(ByVal Cells As IRange, ByVal Row As Integer, ByVal Col As Integer) As IRange
+        Return Cells(6 + Row, Col + 1)
     End Function
 
     Private Shared ReadOnly SettingNames() As String = {"Location ID", "Location notes", "Grid mode", "Rows", "Columns", "Sheets",
@@ -559,7 +574,7 @@ Partial Public Class Frm_InspectionPlan
             Dim Cells As IRange = Book.Worksheets(Sheet).Cells
             For Row As Integer = 0 To Plan.ISP_Settings.Rows - 1
                 For Col As Integer = 0 To Plan.ISP_Settings.Columns - 1
-                    Plan.PreviousReadings(Sheet * Plan.ISP_Settings.Rows + Row)(Col) = Cells(6 + Row, Col + 1).Text
+                    Plan.PreviousReadings(Sheet * Plan.ISP_Settings.Rows + Row)(Col) = ReadingCell(Cells, Row, Col).Text
                 Next
             Next
         Next

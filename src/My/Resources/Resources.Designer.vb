@@ -960,6 +960,12 @@ Namespace My.Resources
             End Get
         End Property
 
+        Friend ReadOnly Property RS_PlanNotLoaded() As String
+            Get
+                Return ResourceManager.GetString("RS_PlanNotLoaded", resourceCulture)
+            End Get
+        End Property
+
         Friend ReadOnly Property RS_Plan_Name() As String
             Get
                 Return ResourceManager.GetString("RS_Plan_Name", resourceCulture)
