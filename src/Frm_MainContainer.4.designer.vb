@@ -78,9 +78,9 @@ Partial Class Frm_MainContainer
         Me.ComboItem3 = New ComboItem With {.Text = "Plan 3"}
         Me.Cmb_InspectionPlans = New ComboBoxItem With {.Name = "Cmb_InspectionPlans", .ComboWidth = 160}
         Me.Btn_Display = New ButtonItem("Btn_Display", "Display")
-        Me.Btn_DataView = New ButtonItem("Btn_DataView", "Data")
-        Me.Btn_PlanView = New ButtonItem("Btn_PlanView", "Plan")
-        Me.Btn_BLNView = New ButtonItem("Btn_BLNView", "BLN map")
+        Me.Btn_DataView = New ButtonItem("Btn_DataView", "Data") With {.AutoCheckOnClick = True}
+        Me.Btn_PlanView = New ButtonItem("Btn_PlanView", "Plan") With {.AutoCheckOnClick = True}
+        Me.Btn_BLNView = New ButtonItem("Btn_BLNView", "BLN map") With {.AutoCheckOnClick = True}
         Me.Btn_ScanView = New ButtonItem("Btn_ScanView", "Scan")
         Me.Btn_MinMaxView = New ButtonItem("Btn_MinMaxView", "Min / max")
         Me.Btn_RangeView = New ButtonItem("Btn_RangeView", "Range")

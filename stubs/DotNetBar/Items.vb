@@ -159,6 +159,8 @@ Namespace DevComponents.DotNetBar
 
         Public Property ImagePosition As eImagePosition
         Public Property ButtonStyle As eButtonStyle
+        ''' <summary>When True a click turns Checked over before Click is raised.</summary>
+        Public Property AutoCheckOnClick As Boolean
 
         Public Property Checked As Boolean
             Get
@@ -185,6 +187,7 @@ Namespace DevComponents.DotNetBar
 
         ''' <summary>A button with sub items opens them as a menu; a plain button raises Click.</summary>
         Public Overrides Sub RaiseClick()
+            If AutoCheckOnClick Then Checked = Not Checked
             If SubItems.Count > 0 AndAlso HostCreated Then
                 If m_Menu Is Nothing Then
                     m_Menu = New ContextMenuStrip
