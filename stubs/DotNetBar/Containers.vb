@@ -5,12 +5,12 @@ Imports System.ComponentModel
 
 Namespace DevComponents.DotNetBar
 
-    ''' <summary>A group of items with its caption below them.</summary>
+    ''' <summary>A group of items, in columns from the top, with its caption below them; it is as wide as its columns.</summary>
     Public Class RibbonBar
         Inherits Panel
         Implements IItemOwner
 
-        Private ReadOnly m_Flow As New FlowLayoutPanel With {.Dock = DockStyle.Fill, .WrapContents = False}
+        Private ReadOnly m_Flow As New FlowLayoutPanel With {.Dock = DockStyle.Fill, .FlowDirection = FlowDirection.TopDown}
         Private ReadOnly m_Caption As New Label With {.Dock = DockStyle.Bottom, .Height = 16, .TextAlign = ContentAlignment.MiddleCenter}
         Private ReadOnly m_Items As SubItemsCollection
 
@@ -22,6 +22,10 @@ Namespace DevComponents.DotNetBar
             Controls.Add(m_Caption)
             BorderStyle = BorderStyle.FixedSingle
             Width = 60
+            AddHandler m_Flow.Layout, Sub(s, e)
+                                          Dim Right As Integer = m_Flow.Controls.Cast(Of Control)().Where(Function(c) c.Visible).Select(Function(c) c.Right + c.Margin.Right).DefaultIfEmpty(0).Max()
+                                          Width = Math.Max(Right, TextRenderer.MeasureText(m_Caption.Text, m_Caption.Font).Width) + 8
+                                      End Sub
         End Sub
 
         Public ReadOnly Property Items As SubItemsCollection
@@ -41,7 +45,6 @@ Namespace DevComponents.DotNetBar
 
         Private Sub ItemAdded(ByVal item As BaseItem) Implements IItemOwner.ItemAdded
             m_Flow.Controls.Add(item.HostControl)
-            Width = Math.Max(Width, m_Flow.PreferredSize.Width + 4)
         End Sub
 
         Private Sub ItemClicked(ByVal item As BaseItem) Implements IItemOwner.ItemClicked
