@@ -12,7 +12,6 @@ Namespace DevComponents.AdvTree
 
     Public Class NodeConnector
         Inherits Component
-        Public Property LineColor As Color
     End Class
 
     Public Class NodeCollection

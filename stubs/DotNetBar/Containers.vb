@@ -238,15 +238,6 @@ Namespace DevComponents.DotNetBar
             End Get
         End Property
 
-        Public ReadOnly Property SelectedPanel As NavigationPanePanel
-            Get
-                For Each c As Control In Controls
-                    If TypeOf c Is NavigationPanePanel AndAlso c.Visible Then Return CType(c, NavigationPanePanel)
-                Next
-                Return Nothing
-            End Get
-        End Property
-
         Protected Overrides Sub OnControlAdded(ByVal e As ControlEventArgs)
             MyBase.OnControlAdded(e)
             If TypeOf e.Control Is NavigationPanePanel Then

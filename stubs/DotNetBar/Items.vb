@@ -52,7 +52,6 @@ Namespace DevComponents.DotNetBar
 
         Public Property Name As String
         Public Property Tag As Object
-        Public Property Tooltip As String
         Public Property Image As Image
         Friend Property Owner As IItemOwner
 
@@ -158,7 +157,6 @@ Namespace DevComponents.DotNetBar
         End Sub
 
         Public Property ImagePosition As eImagePosition
-        Public Property ButtonStyle As eButtonStyle
         ''' <summary>When True a click turns Checked over before Click is raised.</summary>
         Public Property AutoCheckOnClick As Boolean
 
@@ -211,12 +209,6 @@ Namespace DevComponents.DotNetBar
             Next
         End Sub
     End Class
-
-    Public Enum eButtonStyle
-        [Default]
-        ImageAndText
-        TextOnlyAlways
-    End Enum
 
     Public Class Office2007StartButton
         Inherits ButtonItem
