@@ -593,6 +593,7 @@ Partial Public Class Frm_Waveform
             If Not (DuelModeActive = True) Then 'Displays the calibration data in a normal mode
                 Refresh_CalTab_Labels(DFDStructSend)
                 Display_Cal(DFDStructSend)
+                Refresh_Panel_CalTab_Labels(DFDStructSend)
                 Display_PanelCal(DFDStructSend)
                 ' PictureBox1Update is cleared only after a valid item has been painted.
                 PictureBox1Update = False
@@ -720,10 +721,14 @@ Partial Public Class Frm_Waveform
 
     'Selects data in the PanelView TreeView and sets focus on Calibration data tab
     Private Sub Atv_Panels_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Atv_Panels.DoubleClick
-        ' The tag is used directly as the index into DFD and Panels. Outside dual mode the item
-        ' always goes to viewport 1; in dual mode it goes to the selected viewport.
+        ' The tree tags each panel "file,panel", e.g. "1,5" for panel 5 of file 1. Outside dual
+        ' mode the item always goes to viewport 1; in dual mode it goes to the selected viewport.
+        ' Nodes with no Tag (the file and group nodes) are ignored.
+        If Atv_Panels.SelectedNode.Tag Is Nothing Then Exit Sub
         SelectedNode = CType(Atv_Panels.SelectedNode.Tag, String)
-        If DFD(SelectedNode).IsValid = True Then
+        Dim Panels() As DFDType = PCDataFile(CInt(Split(SelectedNode, ",")(0))).Panels
+        SelectedNode = Split(SelectedNode, ",")(1)
+        If Panels(SelectedNode).IsValid = True Then
             If DuelModeActive = False Then
                 SelectedViewPort = 1
                 ViewPortData(SelectedViewPort) = Panels(SelectedNode)

@@ -108,7 +108,8 @@ Namespace DevComponents.AdvTree
     ''' <summary>
     ''' The tree. SelectedIndex is the row of the selected node counting every node above it in
     ''' display order (-1 with none). A mouse button selects the node under it before MouseDown is
-    ''' raised, and dragging a node raises NodeDragStart.
+    ''' raised; the second press of a double click raises DoubleClick instead. Dragging a node
+    ''' raises NodeDragStart.
     ''' </summary>
     Public Class AdvTree
         Inherits Panel
@@ -125,7 +126,6 @@ Namespace DevComponents.AdvTree
             m_Nodes = New NodeCollection(m_Tree.Nodes)
             Controls.Add(m_Tree)
             AddHandler m_Tree.MouseDown, AddressOf Tree_MouseDown
-            AddHandler m_Tree.DoubleClick, Sub(s, e) RaiseEvent DoubleClick(Me, e)
             AddHandler m_Tree.ItemDrag, Sub(s, e)
                                             m_Tree.SelectedNode = CType(e.Item, TreeNode)
                                             RaiseEvent NodeDragStart(Me, EventArgs.Empty)
@@ -178,7 +178,11 @@ Namespace DevComponents.AdvTree
         Private Sub Tree_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs)
             Dim hit As TreeNode = m_Tree.GetNodeAt(e.Location)
             If hit IsNot Nothing Then m_Tree.SelectedNode = hit
-            RaiseEvent MouseDown(Me, e)
+            If e.Clicks = 2 Then
+                RaiseEvent DoubleClick(Me, e)
+            Else
+                RaiseEvent MouseDown(Me, e)
+            End If
         End Sub
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit

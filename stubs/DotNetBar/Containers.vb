@@ -279,6 +279,7 @@ Namespace DevComponents.DotNetBar
 
         Private m_Text As String = ""
         Private m_Visible As Boolean = True
+        Friend Owner As TabControl
         Friend ReadOnly Header As New Button With {.AutoSize = True, .Margin = New Padding(0), .Padding = New Padding(0)}
 
         Public Sub New()
@@ -308,6 +309,8 @@ Namespace DevComponents.DotNetBar
             Set(ByVal value As Boolean)
                 m_Visible = value
                 Header.Visible = value
+                ' A hidden tab's page does not show, even while its tab is the selected one.
+                If AttachedControl IsNot Nothing AndAlso Owner IsNot Nothing Then AttachedControl.Visible = value AndAlso Owner.SelectedTab Is Me
             End Set
         End Property
     End Class
@@ -371,7 +374,7 @@ Namespace DevComponents.DotNetBar
                 For Each tab As TabItem In m_Tabs
                     tab.Header.BackColor = If(tab Is value, SystemColors.Highlight, SystemColors.Control)
                     tab.Header.ForeColor = If(tab Is value, SystemColors.HighlightText, SystemColors.ControlText)
-                    If tab.AttachedControl IsNot Nothing Then tab.AttachedControl.Visible = tab Is value
+                    If tab.AttachedControl IsNot Nothing Then tab.AttachedControl.Visible = tab Is value AndAlso tab.Visible
                 Next
                 If changed Then RaiseEvent SelectedTabChanged(Me, EventArgs.Empty)
             End Set
@@ -387,9 +390,10 @@ Namespace DevComponents.DotNetBar
         End Property
 
         Friend Sub TabAdded(ByVal tab As TabItem)
+            tab.Owner = Me
             m_Strip.Controls.Add(tab.Header)
             AddHandler tab.Header.Click, Sub(s, e) SelectedTab = tab
-            If tab.AttachedControl IsNot Nothing Then tab.AttachedControl.Visible = tab Is m_Selected
+            If tab.AttachedControl IsNot Nothing Then tab.AttachedControl.Visible = tab Is m_Selected AndAlso tab.Visible
         End Sub
 
         Protected Overrides Sub OnControlAdded(ByVal e As ControlEventArgs)

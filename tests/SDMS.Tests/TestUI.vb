@@ -73,6 +73,27 @@ Public Module TestUI
         GetType(Form).GetMethod("OnDragDrop", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Screen, New Object() {Drop})
     End Sub
 
+    ''' <summary>
+    ''' Double-clicks Node of Tree as the mouse does: the second press of the double click, at the
+    ''' node, reaches the tree's own mouse handling.
+    ''' </summary>
+    Friend Sub DoubleClickNode(ByVal Tree As DevComponents.AdvTree.AdvTree, ByVal Node As DevComponents.AdvTree.Node)
+        Dim View As TreeView = CType(Tree.Controls(0), TreeView)
+        Dim Shown As TreeNode = Find(View.Nodes, Node)
+        Shown.EnsureVisible()
+        Dim Press As New MouseEventArgs(MouseButtons.Left, 2, Shown.Bounds.X + 5, Shown.Bounds.Y + Shown.Bounds.Height \ 2, 0)
+        GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(View, New Object() {Press})
+    End Sub
+
+    Private Function Find(ByVal Nodes As TreeNodeCollection, ByVal Node As DevComponents.AdvTree.Node) As TreeNode
+        For Each Shown As TreeNode In Nodes
+            If Shown.Tag Is Node Then Return Shown
+            Dim Below As TreeNode = Find(Shown.Nodes, Node)
+            If Below IsNot Nothing Then Return Below
+        Next
+        Return Nothing
+    End Function
+
     ''' <summary>The main window, shown as the program shows it at start; a new test's messages and answers start empty.</summary>
     Public Function MainWindow() As Frm_MainContainer
         Dim Main As Frm_MainContainer = Nothing

@@ -76,22 +76,49 @@ Public Class WaveformTests
                    End Sub)
     End Sub
 
+    ''' <summary>
+    ''' Loads a second file beside example.dfd into the trees' first two slots: a copy whose panel 2
+    ''' and B-scan 2 have other labels.
+    ''' </summary>
+    Private Sub LoadSecondFile()
+        Dim Second As String = Path.Combine(TestUI.NewFolder(), "site2.dfd")
+        File.WriteAllText(Second, File.ReadAllText(TestUI.DataFile("example.dfd")).Replace("Label=Plate scan", "Label=Nozzle scan").Replace("Label=Corrosion map 2", "Label=Pipe map 2"))
+        ReadDatafromFile(TestUI.DataFile("example.dfd"), 0)
+        ReadDatafromFile(Second, 1)
+    End Sub
+
     <Fact>
-    Public Sub TheBScanTreeShowsTheChosenBScan()
+    Public Sub DoubleClickingABScanOfTheSecondFileDrawsIt()
         TestUI.Run(Sub()
+                       LoadSecondFile()
                        Ref_Info_DFD.Modeltype = 5
                        Main.Set_DFDConnected_State(True)
                        Screen.PerformLayout()
                        Assert.True(Screen.PBtn_BScans.Visible)
                        Screen.PBtn_BScans.RaiseClick()
-                       Dim BScan = Screen.Trv_BScans.Nodes(0).Nodes(0).Nodes(1)
-                       Assert.Equal("2 - Corrosion map 2", BScan.Text)
-                       Screen.Trv_BScans.SelectedNode = BScan
-                       GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(
-                           Screen.Trv_BScans.Controls(0), New Object() {EventArgs.Empty})
+                       Assert.False(Screen.TAB_CAL.AttachedControl.Visible)
+                       Dim BScan = Screen.Trv_BScans.Nodes(1).Nodes(0).Nodes(1)
+                       Assert.Equal("2 - Pipe map 2", BScan.Text)
+                       TestUI.DoubleClickNode(Screen.Trv_BScans, BScan)
                        Assert.True(Pixels(Screen.PictureBox1, Color.SlateGray) > 1000)
-                       Assert.Equal("Corrosion map 2", Screen.Txt_Label.Text)
+                       Assert.Equal({"Pipe map 2", "50.0"}, {Screen.Txt_Label.Text, Screen.Lbl_Range.Text})
                        Main.Set_DFDConnected_State(False)
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DoubleClickingAPanelOfTheSecondFileShowsItWithItsCaptions()
+        TestUI.Run(Sub()
+                       LoadSecondFile()
+                       Main.Btn_CalibrationView.RaiseClick()
+                       Screen.Btn_Panels_Panel.RaiseClick()
+                       Dim Panel = Screen.Atv_Panels.Nodes(1).Nodes(0).Nodes(1)
+                       Assert.Equal("2 - Nozzle scan", Panel.Text)
+                       TestUI.DoubleClickNode(Screen.Atv_Panels, Panel)
+                       Assert.Equal({"Nozzle scan", "50.0", "44.0"}, {Screen.Txt_Label.Text, Screen.Txt_CP_Range.Text, Screen.Txt_CP_Gain.Text})
+                       Assert.Equal({"Range", "Delay", "Velocity"}, {Screen.Lbl_CP_Range.Text, Screen.Lbl_CP_Delay.Text, Screen.Lbl_CP_Velocity.Text})
+                       TestUI.DoubleClickNode(Screen.Atv_Panels, Screen.Atv_Panels.Nodes(1).Nodes(0))
+                       Assert.Equal("Nozzle scan", Screen.Txt_Label.Text)
                    End Sub)
     End Sub
 
