@@ -55,8 +55,9 @@ Public Module DataFiles
                                    End Sub)
 
         PCDataFile(Slot).IsLoaded = True
-        ' The program takes the name after the last backslash as the file's name, as on Windows.
-        PCDataFile(Slot).Filename = FileName.Replace("/"c, "\"c)
+        ' The program takes the name after the last backslash as the file's name, as on Windows; it
+        ' is kept without its extension, which Save all adds back as ".dfd".
+        PCDataFile(Slot).Filename = Path.ChangeExtension(FileName, Nothing).Replace("/"c, "\"c)
     End Sub
 
     ''' <summary>

@@ -557,12 +557,12 @@ Partial Public Class Frm_InspectionPlan
             .Sheets = CInt(Val(Value(5)))
             .IncrementMode = CInt(Val(Value(6)))
             .StoreMode = CInt(Val(Value(7)))
-            .AlarmsOn = Value(8) = "True"
+            .AlarmsOn = UCase(Value(8)) = "TRUE"
             .AlarmMin = Val(Value(9))
             .AlarmMax = Val(Value(10))
             .NotesMode = CInt(Val(Value(11)))
-            .PreviousReadings = Value(12) = "True"
-            .SequenceTest = Value(13) = "True"
+            .PreviousReadings = UCase(Value(12)) = "TRUE"
+            .SequenceTest = UCase(Value(13)) = "TRUE"
             .ThicknessMeasurements = CInt(Val(Value(14)))
             .Notes = Enumerable.Range(SettingNames.Length, CA_Notes.Length).Select(Value).ToArray()
             .ColumnLabels = Enumerable.Range(1, .Columns).Select(Function(Col) First(5, Col).Text).ToArray()

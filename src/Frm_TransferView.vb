@@ -114,16 +114,10 @@ Public Class Frm_TransferView
 
         DFDPlans = CType(Serializer.Deserialize(New IO.StringReader(Reply)), T_InspectionPlan())
         Set_ProgressBar(1)
-        Dim Free As Integer = 0
+        ' As "Open plans" does: sized readings, and a warning once the list is full.
         For Each Plan As T_InspectionPlan In DFDPlans
-            Do While Free <= InspectionPlans.GetUpperBound(0) AndAlso InspectionPlans(Free).IsValid
-                Free += 1
-            Loop
-            If Free > InspectionPlans.GetUpperBound(0) Then Exit For
-            InspectionPlans(Free) = Plan
-            InspectionPlans(Free).IsValid = True
+            If Frm_InspectionPlan.AddPlan(Plan) < 0 Then Exit For
         Next
-        Frm_InspectionPlan.Refresh_PlanList()
     End Sub
 
     Public Sub ClearAll_DFDPanels()

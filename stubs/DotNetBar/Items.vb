@@ -262,14 +262,21 @@ Namespace DevComponents.DotNetBar
         Inherits BaseItem
 
         Private ReadOnly m_Combo As New ComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList}
+        Private m_Expanded As Boolean
 
         Public Event SelectedIndexChanged As EventHandler
         Public Event ExpandChange As EventHandler
 
         Public Sub New()
             AddHandler m_Combo.SelectedIndexChanged, Sub(s, e) RaiseEvent SelectedIndexChanged(Me, e)
-            AddHandler m_Combo.DropDown, Sub(s, e) RaiseEvent ExpandChange(Me, e)
-            AddHandler m_Combo.DropDownClosed, Sub(s, e) RaiseEvent ExpandChange(Me, e)
+            AddHandler m_Combo.DropDown, Sub(s, e)
+                                             m_Expanded = True
+                                             RaiseEvent ExpandChange(Me, e)
+                                         End Sub
+            AddHandler m_Combo.DropDownClosed, Sub(s, e)
+                                                   m_Expanded = False
+                                                   RaiseEvent ExpandChange(Me, e)
+                                               End Sub
             AddHandler m_Combo.Click, Sub(s, e) RaiseClick()
         End Sub
 
@@ -297,10 +304,13 @@ Namespace DevComponents.DotNetBar
             End Set
         End Property
 
-        ''' <summary>True while the list is dropped down; setting it opens or closes the list.</summary>
+        ''' <summary>
+        ''' True while the list is dropped down, already when ExpandChange is raised for its opening;
+        ''' setting it opens or closes the list.
+        ''' </summary>
         Public Property Expanded As Boolean
             Get
-                Return m_Combo.DroppedDown
+                Return m_Expanded
             End Get
             Set(ByVal value As Boolean)
                 m_Combo.DroppedDown = value

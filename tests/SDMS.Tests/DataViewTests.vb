@@ -22,8 +22,7 @@ Public Class DataViewTests
         TestUI.Answer(TestUI.DataFile("inspection.ipl"))
         TestUI.Run(Sub()
                        Main.Btn_OpenIP.RaiseClick()
-                       Main.Cmb_InspectionPlans.Expanded = True
-                       Main.Cmb_InspectionPlans.Expanded = False
+                       TestUI.DropDown(Main.Cmb_InspectionPlans)
                        Main.Cmb_InspectionPlans.SelectedIndex = 0
                        Main.Btn_Display.RaiseClick()
                    End Sub)
@@ -90,6 +89,22 @@ Public Class DataViewTests
                        Assert.True(Graded({Fill(1, 2), Fill(3, 1), Fill(1, 1), Fill(1, 3), Fill(3, 3)}))
                        View.Cmb_Sheet.SelectedIndex = 1
                        Assert.Equal("8.0 7.5 7.7|6.9 9.6 8.1|7.3 7.0 ", Texts())
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ThePlanListShowsThePlansOfThePlanScreenWhenOpened()
+        TestUI.Answer(TestUI.DataFile("plans.ipl"))
+        TestUI.Run(Sub() Main.Btn_OpenIPCollection.RaiseClick())
+        TestUI.Run(Sub()
+                       TestUI.DropDown(Main.Cmb_InspectionPlans)
+                       Assert.Equal({"Tank 2 nozzles", "Pipe rack 7"}, Main.Cmb_InspectionPlans.Items.Cast(Of Object).Select(Function(Item) CStr(Item)))
+                   End Sub)
+        TestUI.Answer(DialogResult.OK)
+        TestUI.Run(Sub() Main.Btn_ClearLoadedPlans.RaiseClick())
+        TestUI.Run(Sub()
+                       TestUI.DropDown(Main.Cmb_InspectionPlans)
+                       Assert.Empty(Main.Cmb_InspectionPlans.Items)
                    End Sub)
     End Sub
 

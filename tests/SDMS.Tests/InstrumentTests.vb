@@ -142,7 +142,9 @@ Public Class InstrumentTests
 
     <Fact>
     Public Sub QuickDownloadOfPlansFillsThePlansThatAreNotValid()
-        Connect(StartInstrument(TestUI.DataFile("plans.ipl")))
+        Dim NoReadings As String = Path.Combine(TestUI.NewFolder(), "noreadings.ipl")
+        File.WriteAllText(NoReadings, Text.RegularExpressions.Regex.Replace(File.ReadAllText(TestUI.DataFile("plans.ipl")), "<Readings>.*</Readings>", "", Text.RegularExpressions.RegexOptions.Singleline))
+        Connect(StartInstrument(NoReadings))
         TestUI.Run(Sub()
                        Redimention_InspectionPlans()
                        InspectionPlans(0) = New T_InspectionPlan With {.IsValid = True, .Readings = New T_Reading()() {}}
@@ -153,7 +155,9 @@ Public Class InstrumentTests
                        Assert.Equal({"Inspection plans (1)"}, GroupNames(Transfer().Trv_DFD))
                        Assert.Equal({"Inspection plans (2)"}, GroupNames(Transfer().Trv_PC))
                        Assert.Equal(2, TestUI.Forms().Frm_InspectionPlan.LstView_Inspections.Items.Count)
+                       Assert.Equal(2, InspectionPlans(1).Readings.Length)
                    End Sub)
+        Assert.Equal({"Connected to the instrument, model type 5"}, TestUI.Messages)
     End Sub
 
     <Fact>

@@ -94,6 +94,13 @@ Public Module TestUI
         Return Nothing
     End Function
 
+    ''' <summary>Opens the list of a combo box item as a click on it does, then closes it again.</summary>
+    Friend Sub DropDown(ByVal Combo As DevComponents.DotNetBar.ComboBoxItem)
+        Dim Box As ComboBox = CType(Combo.HostControl, ComboBox)
+        GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Box, New Object() {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})
+        Box.DroppedDown = False
+    End Sub
+
     ''' <summary>The main window, shown as the program shows it at start; a new test's messages and answers start empty.</summary>
     Public Function MainWindow() As Frm_MainContainer
         Dim Main As Frm_MainContainer = Nothing
