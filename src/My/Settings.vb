@@ -18,7 +18,7 @@ Namespace My
         End Property
 
         ''' <summary>The culture of the user interface, such as en-GB or ru-RU.</summary>
-        <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("")>
+        <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("en-GB")>
         Public Property LangString() As String
             Get
                 Return CType(Me("LangString"), String)

@@ -32,4 +32,23 @@ Public Class MainWindowTests
                    End Sub)
     End Sub
 
+    <Fact>
+    Public Sub ChoosingALanguageShowsTheProgramsMessagesInIt()
+        Dim Main As Frm_MainContainer = TestUI.MainWindow()
+        Dim Notes As String = Path.Combine(TestUI.NewFolder(), "notes.txt")
+        File.WriteAllText(Notes, "")
+        TestUI.Run(Sub() Assert.Equal(0, Main.cmb_Languages.SelectedIndex))
+        For Each Language As Integer In {1, 0}
+            TestUI.Answer(DialogResult.No, Notes)
+            TestUI.Run(Sub()
+                           Main.cmb_Languages.SelectedIndex = Language
+                           Main.Btn_FileOpen.RaiseClick()
+                       End Sub)
+        Next
+        Assert.Equal({"Новый язык будет включён после перезапуска программы. Перезапустить сейчас?",
+                      "Неизвестный формат файла: выберите файл данных .dfd или .dfl.",
+                      "The new language is used once the program restarts. Restart now?",
+                      "Unknown file format: choose a .dfd or .dfl data file."}, TestUI.Messages)
+    End Sub
+
 End Class
