@@ -309,10 +309,14 @@ Namespace DevComponents.DotNetBar
             Set(ByVal value As Boolean)
                 m_Visible = value
                 Header.Visible = value
-                ' A hidden tab's page does not show, even while its tab is the selected one.
-                If AttachedControl IsNot Nothing AndAlso Owner IsNot Nothing Then AttachedControl.Visible = value AndAlso Owner.SelectedTab Is Me
+                ShowPage()
             End Set
         End Property
+
+        ''' <summary>Shows the page of the selected tab of its tab control; a hidden tab's page does not show.</summary>
+        Friend Sub ShowPage()
+            If AttachedControl IsNot Nothing AndAlso Owner IsNot Nothing Then AttachedControl.Visible = m_Visible AndAlso Owner.SelectedTab Is Me
+        End Sub
     End Class
 
     Public Class TabsCollection
@@ -374,7 +378,7 @@ Namespace DevComponents.DotNetBar
                 For Each tab As TabItem In m_Tabs
                     tab.Header.BackColor = If(tab Is value, SystemColors.Highlight, SystemColors.Control)
                     tab.Header.ForeColor = If(tab Is value, SystemColors.HighlightText, SystemColors.ControlText)
-                    If tab.AttachedControl IsNot Nothing Then tab.AttachedControl.Visible = tab Is value AndAlso tab.Visible
+                    tab.ShowPage()
                 Next
                 If changed Then RaiseEvent SelectedTabChanged(Me, EventArgs.Empty)
             End Set
@@ -393,7 +397,7 @@ Namespace DevComponents.DotNetBar
             tab.Owner = Me
             m_Strip.Controls.Add(tab.Header)
             AddHandler tab.Header.Click, Sub(s, e) SelectedTab = tab
-            If tab.AttachedControl IsNot Nothing Then tab.AttachedControl.Visible = tab Is m_Selected AndAlso tab.Visible
+            tab.ShowPage()
         End Sub
 
         Protected Overrides Sub OnControlAdded(ByVal e As ControlEventArgs)
