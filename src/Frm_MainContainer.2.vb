@@ -355,8 +355,8 @@ Partial Public Class Frm_MainContainer
 
             If (Dlg_DirectorySelect.ShowDialog() = Windows.Forms.DialogResult.OK) Then
 
-                ' Every slot from 0 to MaxNumberofDFDFiles - 1 is visited, loaded or not.
-                For DFDIdx = 0 To MaxNumberofDFDFiles - 1
+                ' Every slot from 0 to MaxNumberofDFDFiles is visited, loaded or not.
+                For DFDIdx = 0 To MaxNumberofDFDFiles
 
                     FileNameParts = Split(PCDataFile(DFDIdx).Filename, "\")
                     ' Only the last segment of the stored path is kept. For example,

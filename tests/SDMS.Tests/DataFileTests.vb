@@ -82,22 +82,26 @@ Public Class DataFileTests
     End Sub
 
     <Fact>
-    Public Sub SaveAllWritesAFilePerSlotAndMergeSaveOneFileOfAll()
+    Public Sub MergeSaveWritesOneFileOfAllAndSaveAllAFilePerSlot()
         Dim Folder As String = TestUI.NewFolder()
         Dim Second As String = Path.Combine(TestUI.NewFolder(), "site2.dfl")
+        Dim Fourth As String = Path.Combine(TestUI.NewFolder(), "site4.dfd")
         File.Copy(TestUI.DataFile("example.dfd"), Second)
+        File.Copy(TestUI.DataFile("example.dfd"), Fourth)
         OpenFile(TestUI.DataFile("example.dfd"))
         OpenFile(Second)
-        TestUI.Answer(Folder)
-        TestUI.Run(Sub() Main.Btn_SaveAll.RaiseClick())
-        Assert.Equal({"example.dfd", "site2.dfd"}, Directory.GetFiles(Folder).Select(Function(Saved) Path.GetFileName(Saved)).OrderBy(Function(Name) Name))
-        TestUI.Answer(Path.Combine(Folder, "merged.dfd"))
+        Dim Merged As String = Path.Combine(TestUI.NewFolder(), "merged.dfd")
+        TestUI.Answer(Merged)
         TestUI.Run(Sub() Main.Btn_MergeSave.RaiseClick())
-        OpenFile(Path.Combine(Folder, "merged.dfd"))
+        OpenFile(Merged)
         TestUI.Run(Sub()
                        Assert.Equal(6, PCDataFile(3).Alogs.Count(Function(r) r.IsValid))
                        Assert.Equal(Contents(1).Concat(Contents(2)).OrderBy(Function(l) l), Contents(3).OrderBy(Function(l) l))
                    End Sub)
+        OpenFile(Fourth)
+        TestUI.Answer(Folder)
+        TestUI.Run(Sub() Main.Btn_SaveAll.RaiseClick())
+        Assert.Equal({"example.dfd", "merged.dfd", "site2.dfd", "site4.dfd"}, Directory.GetFiles(Folder).Select(Function(Saved) Path.GetFileName(Saved)).OrderBy(Function(Name) Name))
     End Sub
 
     <Fact>
