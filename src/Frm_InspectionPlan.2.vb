@@ -1,3 +1,4 @@
+Imports System.Globalization
 Imports System.IO
 Imports SpreadsheetGear
 
@@ -272,7 +273,7 @@ Partial Public Class Frm_InspectionPlan
         WizardPlan = WithReadings(WizardPlan)
         For Row As Integer = 0 To Math.Min(Selection.RowCount, WizardPlan.PreviousReadings.Length) - 1
             For Col As Integer = 0 To Math.Min(Selection.ColumnCount, WizardPlan.ISP_Settings.Columns) - 1
-                WizardPlan.PreviousReadings(Row)(Col) = Selection(Row, Col).Text
+                WizardPlan.PreviousReadings(Row)(Col) = CellText(Selection(Row, Col))
             Next
         Next
     End Sub
@@ -518,6 +519,11 @@ Partial Public Class Frm_InspectionPlan
     End Function
 
     ''' <summary>The cell of a plan workbook's sheet that holds the reading of a row and column of the plan.</summary>
+    ''' <summary>A cell's value as text in the invariant culture, so a number reads the same in every language.</summary>
+    Private Shared Function CellText(ByVal Cell As IRange) As String
+        Return Convert.ToString(Cell.Value, CultureInfo.InvariantCulture)
+    End Function
+
     Friend Shared Function ReadingCell(ByVal Cells As IRange, ByVal Row As Integer, ByVal Col As Integer) As IRange
         Return Cells(6 + Row, Col + 1)
     End Function
@@ -547,7 +553,7 @@ Partial Public Class Frm_InspectionPlan
             Exit Sub
         End If
         Dim Plan As New T_InspectionPlan
-        Dim Value As Func(Of Integer, String) = Function(Row) Settings.Cells(Row, 1).Text
+        Dim Value As Func(Of Integer, String) = Function(Row) CellText(Settings.Cells(Row, 1))
         With Plan.ISP_Settings
             .Location_ID = Value(0)
             .Location_Notes = Value(1)
@@ -574,7 +580,7 @@ Partial Public Class Frm_InspectionPlan
             Dim Cells As IRange = Book.Worksheets(Sheet).Cells
             For Row As Integer = 0 To Plan.ISP_Settings.Rows - 1
                 For Col As Integer = 0 To Plan.ISP_Settings.Columns - 1
-                    Plan.PreviousReadings(Sheet * Plan.ISP_Settings.Rows + Row)(Col) = ReadingCell(Cells, Row, Col).Text
+                    Plan.PreviousReadings(Sheet * Plan.ISP_Settings.Rows + Row)(Col) = CellText(ReadingCell(Cells, Row, Col))
                 Next
             Next
         Next
@@ -608,8 +614,8 @@ Partial Public Class Frm_InspectionPlan
             .Columns = ColumnNames.Count
             .Sheets = 1
             .AlarmsOn = Cells(1, 4).Text <> "" OrElse Cells(1, 5).Text <> ""
-            .AlarmMin = Val(Cells(1, 4).Text)
-            .AlarmMax = Val(Cells(1, 5).Text)
+            .AlarmMin = Val(CellText(Cells(1, 4)))
+            .AlarmMax = Val(CellText(Cells(1, 5)))
             .PreviousReadings = True
             .ThicknessMeasurements = 1
             .RowLabels = RowNames.ToArray()
@@ -617,7 +623,7 @@ Partial Public Class Frm_InspectionPlan
         End With
         Plan = WithReadings(Plan)
         For Each Row As Integer In Points
-            Plan.PreviousReadings(RowNames.IndexOf(Cells(Row, 1).Text))(ColumnNames.IndexOf(Cells(Row, 2).Text)) = Cells(Row, 3).Text
+            Plan.PreviousReadings(RowNames.IndexOf(Cells(Row, 1).Text))(ColumnNames.IndexOf(Cells(Row, 2).Text)) = CellText(Cells(Row, 3))
         Next
         ImportedPlan = AddPlan(Plan)
         WbkView_Excel.ActiveWorkbook = Book

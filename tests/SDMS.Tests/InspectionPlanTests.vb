@@ -83,8 +83,8 @@ Public Class InspectionPlanTests
         Assert.Equal({Global.SDMS.My.Resources.RS_RowCol_Error_Message, Global.SDMS.My.Resources.RS_RowCol_Error_Message}, TestUI.Messages)
     End Sub
 
-    <Fact>
-    Public Sub PreviousReadingsComeFromASelectedRangeOfASheet()
+    ''' <summary>Makes a 2 by 3 plan with the wizard, its previous readings taken from the range B7:D8 of plan.xlsx.</summary>
+    Private Sub MakePlanWithReadingsFromASheet()
         TestUI.Run(Sub()
                        Plans.Create_New_IP()
                        Plans.Txt_GridRows.Text = "2"
@@ -104,8 +104,37 @@ Public Class InspectionPlanTests
                        Plans.Btn_Add_to_Plan.PerformClick()
                        Plans.Btn_Wzr_Previous_Next.PerformClick()
                        Plans.Btn_ConfirmPlan.RaiseClick()
-                       Assert.Equal({"8.1", "8.2", "8"}, Assert.Single(ValidPlans()).PreviousReadings(0))
                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PreviousReadingsComeFromASelectedRangeOfASheet()
+        MakePlanWithReadingsFromASheet()
+        TestUI.Run(Sub() Assert.Equal({"8.1", "8.2", "8"}, Assert.Single(ValidPlans()).PreviousReadings(0)))
+    End Sub
+
+    <Fact>
+    Public Sub WorkbookNumbersReadTheSameInRussian()
+        ' The culture of the test's thread goes with each Run to the user-interface thread.
+        Dim English As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("ru-RU")
+        Try
+            MakePlanWithReadingsFromASheet()
+            TestUI.Answer(TestUI.DataFile("plan.xlsx"))
+            TestUI.Run(Sub() Main.Btn_Think_importIP.RaiseClick())
+            TestUI.Answer(TestUI.DataFile("lansara.xlsx"))
+            TestUI.Run(Sub() Main.Btn_ImportLansara.RaiseClick())
+            TestUI.Run(Sub()
+                           Dim Imported = ValidPlans()
+                           Assert.Equal({"8.1", "8.2", "8"}, Imported(0).PreviousReadings(0))
+                           Assert.Equal({5.5, 9.5}, {Imported(1).ISP_Settings.AlarmMin, Imported(1).ISP_Settings.AlarmMax})
+                           Assert.Equal({"8.1", "8.2", "8"}, Imported(1).PreviousReadings(0))
+                           Assert.Equal("11.5", Imported(2).PreviousReadings(1)(0))
+                           Assert.Equal(10.5, Imported(2).ISP_Settings.AlarmMin)
+                       End Sub)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = English
+        End Try
     End Sub
 
     <Fact>
