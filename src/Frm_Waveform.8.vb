@@ -108,7 +108,7 @@ Partial Public Class Frm_Waveform
         If DFD.GATE(0).State.Value = "N/A" Then DFD.GATE(0).State.Value = 0
         If DFD.GATE(1).State.Value = "N/A" Then DFD.GATE(1).State.Value = 0
         If DFD.GATE(2).State.Value = "N/A" Then DFD.GATE(2).State.Value = 0
-        ReportData.GATE = DFD.GATE
+        ReportData.GATE = CType(DFD.GATE.Clone(), GATEType())
 
         ' Val gives 0 for non-numeric text, so only a positive state turns a gate on. The tab is
         ' shown if any of the three gates is on.

@@ -75,13 +75,18 @@ Public Module TestUI
 
     ''' <summary>
     ''' Double-clicks Node of Tree as the mouse does: the second press of the double click, at the
-    ''' node, reaches the tree's own mouse handling.
+    ''' node, reaches the tree's own mouse handling. With no Node, the press is on the tree's empty
+    ''' area at its bottom left.
     ''' </summary>
     Friend Sub DoubleClickNode(ByVal Tree As DevComponents.AdvTree.AdvTree, ByVal Node As DevComponents.AdvTree.Node)
         Dim View As TreeView = CType(Tree.Controls(0), TreeView)
-        Dim Shown As TreeNode = Find(View.Nodes, Node)
-        Shown.EnsureVisible()
-        Dim Press As New MouseEventArgs(MouseButtons.Left, 2, Shown.Bounds.X + 5, Shown.Bounds.Y + Shown.Bounds.Height \ 2, 0)
+        Dim At As New Drawing.Point(5, View.ClientSize.Height - 5)
+        If Node IsNot Nothing Then
+            Dim Shown As TreeNode = Find(View.Nodes, Node)
+            Shown.EnsureVisible()
+            At = New Drawing.Point(Shown.Bounds.X + 5, Shown.Bounds.Y + Shown.Bounds.Height \ 2)
+        End If
+        Dim Press As New MouseEventArgs(MouseButtons.Left, 2, At.X, At.Y, 0)
         GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(View, New Object() {Press})
     End Sub
 

@@ -87,21 +87,46 @@ Public Class WaveformTests
         ReadDatafromFile(Second, 1)
     End Sub
 
+    ''' <summary>Shows the B-scans tree, as the instrument being connected does.</summary>
+    Private Sub ShowBScans()
+        Ref_Info_DFD.Modeltype = 5
+        Main.Set_DFDConnected_State(True)
+        Screen.PerformLayout()
+        Assert.True(Screen.PBtn_BScans.Visible)
+        Screen.PBtn_BScans.RaiseClick()
+    End Sub
+
     <Fact>
-    Public Sub DoubleClickingABScanOfTheSecondFileDrawsIt()
+    Public Sub DoubleClickingABScanOfTheSecondFileDrawsItWithItsGates()
         TestUI.Run(Sub()
                        LoadSecondFile()
-                       Ref_Info_DFD.Modeltype = 5
-                       Main.Set_DFDConnected_State(True)
-                       Screen.PerformLayout()
-                       Assert.True(Screen.PBtn_BScans.Visible)
-                       Screen.PBtn_BScans.RaiseClick()
+                       ShowBScans()
                        Assert.False(Screen.TAB_CAL.AttachedControl.Visible)
                        Dim BScan = Screen.Trv_BScans.Nodes(1).Nodes(0).Nodes(1)
                        Assert.Equal("2 - Pipe map 2", BScan.Text)
                        TestUI.DoubleClickNode(Screen.Trv_BScans, BScan)
                        Assert.True(Pixels(Screen.PictureBox1, Color.SlateGray) > 1000)
                        Assert.Equal({"Pipe map 2", "50.0"}, {Screen.Txt_Label.Text, Screen.Lbl_Range.Text})
+                       TestUI.DoubleClickNode(Screen.Trv_BScans, BScan)
+                       Assert.True(Screen.TAB_GATES.Visible)
+                       Assert.Equal({"On", "5"}, {Screen.Lbl_G1_State.Text, Screen.Lbl_G1_Start.Text})
+                       Assert.Equal("1", PCDataFile(1).DFDBScan(2).GATE(0).State.Value)
+                       Main.Set_DFDConnected_State(False)
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ADoubleClickOnTheEmptyAreaOfATreeChangesNothing()
+        TestUI.Run(Sub()
+                       LoadSecondFile()
+                       ShowBScans()
+                       TestUI.DoubleClickNode(Screen.Trv_BScans, Nothing)
+                       Screen.Btn_Panels_Panel.RaiseClick()
+                       Dim Shown As String = Screen.Txt_Label.Text
+                       TestUI.DoubleClickNode(Screen.Atv_Panels, Nothing)
+                       Assert.Null(Screen.Trv_BScans.SelectedNode)
+                       Assert.Null(Screen.Atv_Panels.SelectedNode)
+                       Assert.Equal(Shown, Screen.Txt_Label.Text)
                        Main.Set_DFDConnected_State(False)
                    End Sub)
     End Sub
