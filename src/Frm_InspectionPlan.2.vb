@@ -518,12 +518,12 @@ Partial Public Class Frm_InspectionPlan
         Return Book
     End Function
 
-    ''' <summary>The cell of a plan workbook's sheet that holds the reading of a row and column of the plan.</summary>
     ''' <summary>A cell's value as text in the invariant culture, so a number reads the same in every language.</summary>
     Private Shared Function CellText(ByVal Cell As IRange) As String
         Return Convert.ToString(Cell.Value, CultureInfo.InvariantCulture)
     End Function
 
+    ''' <summary>The cell of a plan workbook's sheet that holds the reading of a row and column of the plan.</summary>
     Friend Shared Function ReadingCell(ByVal Cells As IRange, ByVal Row As Integer, ByVal Col As Integer) As IRange
         Return Cells(6 + Row, Col + 1)
     End Function
