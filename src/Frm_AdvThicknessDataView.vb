@@ -204,7 +204,7 @@ Public Class Frm_AdvThicknessDataView
     End Function
 
     ''' <summary>A reading as a number, Nothing when it is blank or not a number.</summary>
-    Private Shared Function Thickness(ByVal Reading As String) As Double?
+    Friend Shared Function Thickness(ByVal Reading As String) As Double?
         Dim Value As Double
         If Double.TryParse(If(Reading, "").Trim(), NumberStyles.Float, CultureInfo.InvariantCulture, Value) Then Return Value
         Return Nothing
@@ -340,7 +340,7 @@ Public Class Frm_AdvThicknessDataView
                 For Row As Integer = 0 To .Rows - 1
                     For Col As Integer = 0 To .Columns - 1
                         Dim Reading As String = ShownPlan.Readings(Sheet * .Rows + Row)(Col).Value
-                        If Reading <> "" Then Frm_InspectionPlan.ReadingCell(Cells, Row, Col).Value = If(IsNumeric(Reading), CObj(Val(Reading)), Reading)
+                        If Reading <> "" Then Frm_InspectionPlan.ReadingCell(Cells, Row, Col).Value = Frm_InspectionPlan.ReadingCellValue(Reading)
                     Next
                 Next
             Next

@@ -360,8 +360,8 @@ Partial Public Class Frm_InspectionPlan
             Cmb_StoreMode.SelectedIndex = .StoreMode
             Cmb_NotesMode.SelectedIndex = .NotesMode
             Chk_AlarmEnabled.Checked = .AlarmsOn
-            Txt_AlarmMin.Text = CStr(.AlarmMin)
-            Txt_AlarmMax.Text = CStr(.AlarmMax)
+            Txt_AlarmMin.Text = .AlarmMin.ToString(CultureInfo.InvariantCulture)
+            Txt_AlarmMax.Text = .AlarmMax.ToString(CultureInfo.InvariantCulture)
             Chk_Previous_Readings.Checked = .PreviousReadings
             Chk_SequenceTest.Checked = .SequenceTest
             For Note As Integer = 0 To Math.Min(If(.Notes Is Nothing, 0, .Notes.Length), CA_Notes.Length) - 1
@@ -498,7 +498,7 @@ Partial Public Class Frm_InspectionPlan
                     For Col As Integer = 0 To .Columns - 1
                         Dim Reading As String = Plan.Readings(Sheet * .Rows + Row)(Col).Value
                         If Reading = "" Then Reading = Plan.PreviousReadings(Sheet * .Rows + Row)(Col)
-                        If Reading <> "" Then ReadingCell(Cells, Row, Col).Value = If(IsNumeric(Reading), CObj(Val(Reading)), Reading)
+                        If Reading <> "" Then ReadingCell(Cells, Row, Col).Value = ReadingCellValue(Reading)
                     Next
                 Next
             Next
@@ -526,6 +526,12 @@ Partial Public Class Frm_InspectionPlan
     ''' <summary>The cell of a plan workbook's sheet that holds the reading of a row and column of the plan.</summary>
     Friend Shared Function ReadingCell(ByVal Cells As IRange, ByVal Row As Integer, ByVal Col As Integer) As IRange
         Return Cells(6 + Row, Col + 1)
+    End Function
+
+    ''' <summary>A reading as its workbook cell holds it: a number where it reads as one (with a decimal point, as Val reads it), else its text.</summary>
+    Friend Shared Function ReadingCellValue(ByVal Reading As String) As Object
+        Dim Number As Double? = Frm_AdvThicknessDataView.Thickness(Reading)
+        Return If(Number.HasValue, CObj(Number.Value), Reading)
     End Function
 
     Private Shared ReadOnly SettingNames() As String = {"Location ID", "Location notes", "Grid mode", "Rows", "Columns", "Sheets",

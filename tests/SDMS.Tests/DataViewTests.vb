@@ -175,8 +175,9 @@ Public Class DataViewTests
         Book.Worksheets(0).Cells(0, 5).Value = "kept"
         Book.SaveAs(Merged, FileFormat.OpenXMLWorkbook)
         TestUI.Answer(Merged)
-        TestUI.Run(Sub() Main.Btn_SaveExcelFile.RaiseClick())
+        TestUI.InRussian(Sub() TestUI.Run(Sub() Main.Btn_SaveExcelFile.RaiseClick()))
         Book = Factory.GetWorkbook(Merged)
+        Assert.IsType(Of Double)(Book.Worksheets(0).Cells(6, 1).Value)
         Assert.Equal({"7.8", "9.6", "kept"}, {Book.Worksheets(0).Cells(6, 1).Text, Book.Worksheets(1).Cells(7, 2).Text, Book.Worksheets(0).Cells(0, 5).Text})
     End Sub
 

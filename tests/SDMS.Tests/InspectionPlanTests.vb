@@ -83,12 +83,15 @@ Public Class InspectionPlanTests
         Assert.Equal({Global.SDMS.My.Resources.RS_RowCol_Error_Message, Global.SDMS.My.Resources.RS_RowCol_Error_Message}, TestUI.Messages)
     End Sub
 
-    ''' <summary>Makes a 2 by 3 plan with the wizard, its previous readings taken from the range B7:D8 of plan.xlsx.</summary>
+    ''' <summary>Makes a 2 by 3 plan with the wizard, alarms 3.65 to 9.35, its previous readings taken from the range B7:D8 of plan.xlsx.</summary>
     Private Sub MakePlanWithReadingsFromASheet()
         TestUI.Run(Sub()
                        Plans.Create_New_IP()
                        Plans.Txt_GridRows.Text = "2"
                        Plans.Txt_GridColumns.Text = "3"
+                       Plans.Chk_AlarmEnabled.Checked = True
+                       Plans.Txt_AlarmMin.Text = "3.65"
+                       Plans.Txt_AlarmMax.Text = "9.35"
                        Plans.Chk_Previous_Readings.Checked = True
                        Plans.Btn_Wzr_IPSettings_Next.PerformClick()
                        Plans.Btn_Wzr_Notes_Next.PerformClick()
@@ -115,26 +118,40 @@ Public Class InspectionPlanTests
 
     <Fact>
     Public Sub WorkbookNumbersReadTheSameInRussian()
-        ' The culture of the test's thread goes with each Run to the user-interface thread.
-        Dim English As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
-        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("ru-RU")
-        Try
-            MakePlanWithReadingsFromASheet()
-            TestUI.Answer(TestUI.DataFile("plan.xlsx"))
-            TestUI.Run(Sub() Main.Btn_Think_importIP.RaiseClick())
-            TestUI.Answer(TestUI.DataFile("lansara.xlsx"))
-            TestUI.Run(Sub() Main.Btn_ImportLansara.RaiseClick())
-            TestUI.Run(Sub()
-                           Dim Imported = ValidPlans()
-                           Assert.Equal({"8.1", "8.2", "8"}, Imported(0).PreviousReadings(0))
-                           Assert.Equal({5.5, 9.5}, {Imported(1).ISP_Settings.AlarmMin, Imported(1).ISP_Settings.AlarmMax})
-                           Assert.Equal({"8.1", "8.2", "8"}, Imported(1).PreviousReadings(0))
-                           Assert.Equal("11.5", Imported(2).PreviousReadings(1)(0))
-                           Assert.Equal(10.5, Imported(2).ISP_Settings.AlarmMin)
-                       End Sub)
-        Finally
-            Threading.Thread.CurrentThread.CurrentCulture = English
-        End Try
+        Dim Saved As String = Path.Combine(TestUI.NewFolder(), "russian.xlsx")
+        TestUI.InRussian(
+            Sub()
+                MakePlanWithReadingsFromASheet()
+                TestUI.Run(Sub()
+                               Plans.LstView_Inspections.Items(0).Selected = True
+                               Plans.CtxItem_RecallPlan.PerformClick()
+                               Assert.Equal({"3.65", "9.35"}, {Plans.Txt_AlarmMin.Text, Plans.Txt_AlarmMax.Text})
+                               Plans.Btn_Wzr_IPSettings_Next.PerformClick()
+                               Plans.Btn_Wzr_Notes_Next.PerformClick()
+                               Plans.Btn_Wzr_CustomLabels_Next.PerformClick()
+                               Plans.Btn_Wzr_Previous_Next.PerformClick()
+                               Plans.Btn_ConfirmPlan.RaiseClick()
+                               Dim Recalled = Assert.Single(ValidPlans())
+                               Assert.Equal({3.65, 9.35}, {Recalled.ISP_Settings.AlarmMin, Recalled.ISP_Settings.AlarmMax})
+                               Plans.LstView_Inspections.Items(0).Selected = True
+                               Assert.Equal("3,65", Plans.Txt_AlarmL.Text)
+                           End Sub)
+                TestUI.Answer(Saved)
+                TestUI.Run(Sub() Main.Btn_SaveExcel.RaiseClick())
+                Assert.IsType(Of Double)(SpreadsheetGear.Factory.GetWorkbook(Saved).Worksheets(0).Cells(6, 1).Value)
+                TestUI.Answer(Saved)
+                TestUI.Run(Sub() Main.Btn_Think_importIP.RaiseClick())
+                TestUI.Answer(TestUI.DataFile("lansara.xlsx"))
+                TestUI.Run(Sub() Main.Btn_ImportLansara.RaiseClick())
+                TestUI.Run(Sub()
+                               Dim Imported = ValidPlans()
+                               Assert.Equal({"8.1", "8.2", "8"}, Imported(0).PreviousReadings(0))
+                               Assert.Equal({3.65, 9.35}, {Imported(1).ISP_Settings.AlarmMin, Imported(1).ISP_Settings.AlarmMax})
+                               Assert.Equal({"8.1", "8.2", "8"}, Imported(1).PreviousReadings(0))
+                               Assert.Equal("11.5", Imported(2).PreviousReadings(1)(0))
+                               Assert.Equal(10.5, Imported(2).ISP_Settings.AlarmMin)
+                           End Sub)
+            End Sub)
     End Sub
 
     <Fact>

@@ -43,6 +43,17 @@ Public Module TestUI
         End SyncLock
     End Sub
 
+    ''' <summary>Runs Action with ru-RU as the test thread's culture, which each Run carries to the user-interface thread.</summary>
+    Public Sub InRussian(ByVal Action As Action)
+        Dim Before As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("ru-RU")
+        Try
+            Action()
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = Before
+        End Try
+    End Sub
+
     ''' <summary>The program's forms, as it reaches them (call it on the user-interface thread: each thread has its own).</summary>
     Friend Function Forms() As Global.SDMS.My.MyProject.MyForms
         Return Global.SDMS.My.MyProject.Forms
