@@ -339,6 +339,7 @@ Partial Public Class Frm_MainContainer
         Dim FileNameParts() As String
         Dim DFDIdx As Integer
         Dim ContainerIdx As Integer
+        Dim Started As New List(Of String)
 
         Filename = ""
 
@@ -364,9 +365,12 @@ Partial Public Class Frm_MainContainer
                     Filename = Dlg_DirectorySelect.SelectedPath & "\" & FileNameParts(FileNameParts.GetUpperBound(0))
                     Filename = Filename & ".dfd"
 
-                    ' The target file is removed for every slot, even one that is not loaded,
-                    ' before any of its data is written.
-                    Call Utils.RemoveOldFile(Filename)
+                    ' A loaded slot's target file is removed before its data is written, once per
+                    ' save: a later slot of the same name adds its records to that file.
+                    If PCDataFile(DFDIdx).IsLoaded AndAlso Not Started.Contains(Filename) Then
+                        Call Utils.RemoveOldFile(Filename)
+                        Started.Add(Filename)
+                    End If
 
                     If PCDataFile(DFDIdx).IsLoaded = True Then
                         ' Index 0 of each container array is never saved, because the loops start

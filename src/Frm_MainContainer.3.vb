@@ -26,7 +26,7 @@ Partial Public Class Frm_MainContainer
         ' The folder hint always comes from slot 1, whatever CurrentIndex is. When slot 1 is not
         ' loaded the dialog keeps its previous path.
         If PCDataFile(1).IsLoaded Then
-            Dlg_DirectorySelect.SelectedPath = System.IO.Path.GetDirectoryName(PCDataFile(1).Filename)
+            FDlg_SaveFile.InitialDirectory = System.IO.Path.GetDirectoryName(PCDataFile(1).Filename)
         End If
 
         ' Cancelling the dialog writes nothing and leaves any existing file alone.
@@ -259,7 +259,6 @@ Partial Public Class Frm_MainContainer
         System.Threading.Thread.CurrentThread.CurrentUICulture = System.Threading.Thread.CurrentThread.CurrentCulture
         CurrentCulture = System.Threading.Thread.CurrentThread.CurrentCulture
 
-        InitializeComponent()
         ' The message is read after the UI culture has changed, so it comes from the newly chosen
         ' language's resources.
         MsgBody = My.Resources.RS_Lang_ChangeMessage
@@ -315,9 +314,10 @@ Partial Public Class Frm_MainContainer
     End Sub
 
     Private Sub Btn_ImportLansara_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_ImportLansara.Click
-        ' This compares the form's Name string. The form is only embedded when another form is
-        ' current, but the file open runs in either case.
+        ' This compares the form's Name string. The form is only embedded, in place of the current
+        ' one, when another form is current, but the file open runs in either case.
         If CurrentDisplayed.Name <> "Frm_InspectionPlan" Then
+            CurrentDisplayed.Hide()
             Frm_InspectionPlan.Size = Pnl_SDMS3MainControl.Size
             Frm_InspectionPlan.TopLevel = False
             Frm_InspectionPlan.Parent = Pnl_SDMS3MainControl
@@ -512,8 +512,10 @@ Partial Public Class Frm_MainContainer
     End Sub
 
     Private Sub Btn_Display_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Display.Click
-        ' With nothing selected, SelectedIndex is -1, which lies outside the map array.
-        Frm_AdvThicknessDataView.Switch_to_Inspection_Plan(Cmb_InspectionPlans_ItemsIndex(Cmb_InspectionPlans.SelectedIndex))
+        ' With nothing selected, SelectedIndex is -1, which lies outside the map array, so nothing is shown.
+        If Cmb_InspectionPlans.SelectedIndex <> -1 Then
+            Frm_AdvThicknessDataView.Switch_to_Inspection_Plan(Cmb_InspectionPlans_ItemsIndex(Cmb_InspectionPlans.SelectedIndex))
+        End If
 
     End Sub
 

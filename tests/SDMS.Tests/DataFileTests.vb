@@ -82,12 +82,12 @@ Public Class DataFileTests
     End Sub
 
     <Fact>
-    Public Sub MergeSaveWritesOneFileOfAllAndSaveAllAFilePerSlot()
+    Public Sub MergeSaveWritesOneFileOfAllAndSaveAllAFilePerFileName()
         Dim Folder As String = TestUI.NewFolder()
         Dim Second As String = Path.Combine(TestUI.NewFolder(), "site2.dfl")
-        Dim Fourth As String = Path.Combine(TestUI.NewFolder(), "site4.dfd")
+        Dim Fourth As String = Path.Combine(TestUI.NewFolder(), "example.dfd")
         File.Copy(TestUI.DataFile("example.dfd"), Second)
-        File.Copy(TestUI.DataFile("example.dfd"), Fourth)
+        File.WriteAllText(Fourth, File.ReadAllText(TestUI.DataFile("example.dfd")).Replace("Label=Weld A1", "Label=Weld B1"))
         OpenFile(TestUI.DataFile("example.dfd"))
         OpenFile(Second)
         Dim Merged As String = Path.Combine(TestUI.NewFolder(), "merged.dfd")
@@ -101,7 +101,12 @@ Public Class DataFileTests
         OpenFile(Fourth)
         TestUI.Answer(Folder)
         TestUI.Run(Sub() Main.Btn_SaveAll.RaiseClick())
-        Assert.Equal({"example.dfd", "merged.dfd", "site2.dfd", "site4.dfd"}, Directory.GetFiles(Folder).Select(Function(Saved) Path.GetFileName(Saved)).OrderBy(Function(Name) Name))
+        Assert.Equal({"example.dfd", "merged.dfd", "site2.dfd"}, Directory.GetFiles(Folder).Select(Function(Saved) Path.GetFileName(Saved)).OrderBy(Function(Name) Name))
+        ' The first and fourth files share a name, so both go into one file.
+        TestUI.Run(Sub()
+                       ReadDatafromFile(Path.Combine(Folder, "example.dfd"), 0)
+                       Assert.Equal(Contents(1).Concat(Contents(4)).OrderBy(Function(l) l), Contents(0).OrderBy(Function(l) l))
+                   End Sub)
     End Sub
 
     <Fact>

@@ -105,6 +105,8 @@ Public Class DataViewTests
         TestUI.Run(Sub()
                        TestUI.DropDown(Main.Cmb_InspectionPlans)
                        Assert.Empty(Main.Cmb_InspectionPlans.Items)
+                       ' With no plan chosen, Display shows nothing new.
+                       Main.Btn_Display.RaiseClick()
                    End Sub)
     End Sub
 

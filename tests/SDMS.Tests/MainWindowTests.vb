@@ -45,6 +45,7 @@ Public Class MainWindowTests
                            Main.Btn_FileOpen.RaiseClick()
                        End Sub)
         Next
+        TestUI.Run(Sub() Assert.Single(Main.Controls.OfType(Of DevComponents.DotNetBar.RibbonControl)()))
         Assert.Equal({"Новый язык будет включён после перезапуска программы. Перезапустить сейчас?",
                       "Неизвестный формат файла: выберите файл данных .dfd или .dfl.",
                       "The new language is used once the program restarts. Restart now?",
