@@ -453,6 +453,7 @@ Partial Public Class Frm_Waveform
             End If
             Frm_MainContainer.RBar_CurrentSettings.Visible = True
         Else
+            PBtn_BScans.Visible = False
             Frm_MainContainer.RBar_CurrentSettings.Visible = False
         End If
 
@@ -723,8 +724,8 @@ Partial Public Class Frm_Waveform
     Private Sub Atv_Panels_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Atv_Panels.DoubleClick
         ' The tree tags each panel "file,panel", e.g. "1,5" for panel 5 of file 1. Outside dual
         ' mode the item always goes to viewport 1; in dual mode it goes to the selected viewport.
-        ' Nodes with no Tag (the file and group nodes) are ignored.
-        If Atv_Panels.SelectedNode.Tag Is Nothing Then Exit Sub
+        ' No selected node, and nodes with no Tag (the file and group nodes), are ignored.
+        If Atv_Panels.SelectedNode Is Nothing OrElse Atv_Panels.SelectedNode.Tag Is Nothing Then Exit Sub
         SelectedNode = CType(Atv_Panels.SelectedNode.Tag, String)
         Dim Panels() As DFDType = PCDataFile(CInt(Split(SelectedNode, ",")(0))).Panels
         SelectedNode = Split(SelectedNode, ",")(1)

@@ -72,8 +72,6 @@ Partial Public Class Frm_Waveform
 
         Lbl_DACMode_Name.Text = DFD.DAC.mode.Tag
         Lbl_DACTrigger_Name.Text = DFD.DAC.Trigger.Tag
-        ' Lbl_CurveSelect_Name is shared with the TCG block below, which writes it again later in
-        ' this method. Whatever is set here does not survive the call.
         Lbl_CurveSelect_Name.Text = DFD.DAC.CurveSelect.Tag
         Lbl_DAC_REFGain_Name.Text = DFD.DAC.RefGain.Tag
         Lbl_DAC_Delay_Name.Text = DFD.DAC.Delay.Tag
@@ -100,10 +98,7 @@ Partial Public Class Frm_Waveform
         Lbl_TCGRange_Name.Text = DFD.TCG.Range.Tag
         Lbl_TCGDelay_Name.Text = DFD.TCG.Delay.Tag
         Lbl_TCGRefGain_Name.Text = DFD.TCG.TCGRefGain.Tag
-        ' This second write to Lbl_CurveSelect_Name replaces the DAC curve-select tag set earlier,
-        ' so the TCG tag is what the label finally shows. Moving the DAC block below this one
-        ' would flip which tag appears.
-        Lbl_CurveSelect_Name.Text = DFD.TCG.CurveSelect.Tag
+        Lbl_TCG_CurveSelect_Name.Text = DFD.TCG.CurveSelect.Tag
 
         Lbl_Screen_Type_Name.Text = DFD.VIDEO.ScreenType.Tag
         Lbl_Brightness_Name.Text = DFD.VIDEO.Brightness.Tag

@@ -85,7 +85,8 @@ Partial Public Class Frm_Waveform
         ' InStr returns the position of the match, so any volts value containing "N/A" anywhere,
         ' not only one equal to it, takes this branch.
         If InStr(DFD.TX.Volts.Value, "N/A") Then
-            ReportData.TX.Volts.Value = CStr(Lbl_Volts.Text = "N/A")
+            Txt_CP_Volts.Text = "N/A"
+            ReportData.TX.Volts.Value = Lbl_Volts.Text
         Else
             Txt_CP_Volts.Text = IsTextNumeric(Volt_List, DFD.TX.Volts.Value)
             ReportData.TX.Volts.Value = Lbl_Volts.Text
@@ -308,7 +309,7 @@ Partial Public Class Frm_Waveform
         ' AGC is shown for mode "1" only, unlike the other features, which use "2" or "5".
         If DFD.AGC.mode.Value = "1" Then
             TAB_AGC.Visible = True
-            Lbl_AGC_Mode.Text = IsTextNumeric(Cal_On_Off, DFD.AGC.mode.Value)
+            Lbl_AGC_Mode.Text = IsTextNumeric(Meas_Update, DFD.AGC.mode.Value)
             ReportData.AGC.mode.Value = Lbl_AGC_Mode.Text
             ' The percent sign is added here and goes into the report too. For example, a stored
             ' 80 prints as "80%".
@@ -341,10 +342,8 @@ Partial Public Class Frm_Waveform
         Lbl_Graticle.Text = IsTextNumeric(Graticule, DFD.VIDEO.Graticule.Value)
         ReportData.VIDEO.Graticule.Value = Lbl_Graticle.Text
 
-        ' Only the first character is checked. An empty colour value makes Char.IsNumber throw,
-        ' because index 0 must exist. A value that does not start with a digit leaves all three
-        ' colour labels unchanged.
-        If Char.IsNumber(DFD.VIDEO.Colour.Value, 0) = True Then
+        ' A value that is empty or not a number leaves all three colour labels unchanged.
+        If DigitQ(DFD.VIDEO.Colour.Value) = True Then
             ' The colour code selects a row of DFD_Screen_Colour. Only the text colour is copied
             ' into the report; trace and background are display only.
             Lbl_Text_Colour.Text = DFD_Screen_Colour(CInt(DFD.VIDEO.Colour.Value), 0)

@@ -93,12 +93,12 @@ Partial Public Class Frm_Waveform
         ' Uses InStr, so any Volts text that contains N/A counts as not available, not just an
         ' exact match.
         If InStr(DFD.TX.Volts.Value, "N/A") <> 0 Then
-            ReportData.TX.Volts.Value = CStr(Lbl_Volts.Text = "N/A")
+            Txt_CP_Volts.Text = "N/A"
+            ReportData.TX.Volts.Value = Lbl_Volts.Text
         Else
             Txt_CP_Volts.Text = IsTextNumeric(tmp_TXVoltage, DFD.TX.Volts.Value)
             ReportData.TX.Volts.Value = Lbl_Volts.Text
         End If
-        ReportData.AMP = DFD.AMP 'copy Amp to the report struct
         If DFD.AMP.Detector.Value = "N/A" Then
         End If
         ' Same rule as above: copy the whole MEAS section before writing single fields into it.
@@ -121,10 +121,10 @@ Partial Public Class Frm_Waveform
         Txt_CP_Tmin.Text = IsTextNumeric(tmp_HUD, DFD.MEAS.TMin.Value)
         ReportData.MEAS.TMin.Value = Lbl_TMin.Text
         Txt_CP_Distance.Text = DFD.MEAS.Distance.Value
-        ' An empty height leaves the panel value as it was after ClearPanel. Any other value goes
-        ' through CDbl, so it must be numeric text.
+        ' An empty height leaves the panel value as it was after ClearPanel. Val reads text that is
+        ' not a number, such as "N/A", as 0.
         If DFD.MEAS.height.Value <> "" Then
-            If Val(CDbl(DFD.MEAS.height.Value) >= 2000) <> 0 Then
+            If Val(DFD.MEAS.height.Value) >= 2000 Then
                 Txt_CP_Height.Text = "--"
                 ReportData.MEAS.height.Value = Lbl_Height.Text
             Else

@@ -187,7 +187,7 @@ Partial Public Class Frm_Waveform
         ' An empty height leaves the label unchanged. Heights of 2000 or more show as "--" in both
         ' the label and the report.
         If DFD.MEAS.height.Value <> "" Then
-            If Val(DFD.MEAS.height.Value >= 2000) Then
+            If Val(DFD.MEAS.height.Value) >= 2000 Then
                 Lbl_Height.Text = "--"
                 ReportData.MEAS.height.Value = Lbl_Height.Text
             Else
@@ -327,7 +327,7 @@ Partial Public Class Frm_Waveform
 
         If DFD.AGC.mode.Value = "1" Then
             TAB_AGC.Visible = True
-            Lbl_AGC_Mode.Text = IsTextNumeric(OUTLIER, DFD.AGC.mode.Value)
+            Lbl_AGC_Mode.Text = IsTextNumeric(HUD, DFD.AGC.mode.Value)
             ReportData.AGC.mode.Value = Lbl_AGC_Mode.Text
             ' The report stores the height with the "%" added, for example 80 becomes "80%".
             Lbl_AGC_Height.Text = DFD.AGC.height.Value & "%"
@@ -364,10 +364,10 @@ Partial Public Class Frm_Waveform
         Lbl_Graticle.Text = IsTextNumeric(GRA, DFD.VIDEO.Graticule.Value)
         ReportData.VIDEO.Graticule.Value = Lbl_Graticle.Text
 
-        ' Colours are looked up only when the value starts with a digit. The code picks the row of
-        ' DFD_Screen_Colour, and columns 0, 1 and 2 give text, trace and background. Otherwise the
-        ' three labels keep their previous text.
-        If Char.IsNumber(DFD.VIDEO.Colour.Value, 0) Then
+        ' Colours are looked up only when the value is a number. The code picks the row of
+        ' DFD_Screen_Colour, and columns 0, 1 and 2 give text, trace and background. Otherwise (an
+        ' empty value too) the three labels keep their previous text.
+        If DigitQ(DFD.VIDEO.Colour.Value) Then
             Lbl_Text_Colour.Text = DFD_Screen_Colour(DFD.VIDEO.Colour.Value, 0)
             ReportData.VIDEO.Colour.Value = Lbl_Text_Colour.Text
             Lbl_Trace_Colour.Text = DFD_Screen_Colour(DFD.VIDEO.Colour.Value, 1)

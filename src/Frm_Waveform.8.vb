@@ -63,7 +63,7 @@ Partial Public Class Frm_Waveform
             Lbl_Detect.Text = "N/A"
             ReportData.AMP.Detector.Value = Lbl_Detect.Text
         Else
-            Lbl_Detect.Text = Detector(DFD.AMP.Detector.Value)
+            Lbl_Detect.Text = IsTextNumeric(Detector, DFD.AMP.Detector.Value)
             ReportData.AMP.Detector.Value = Lbl_Detect.Text
         End If
         Lbl_Contour.Text = DFD.AMP.Contour.Value
@@ -72,7 +72,7 @@ Partial Public Class Frm_Waveform
 
         ReportData.TX = DFD.TX
         ' Mode 0 reads Single and 1 reads Double. The report keeps the text, not the code.
-        Lbl_Type.Text = Pulse(CType(DFD.TX.mode.Value, Integer))
+        Lbl_Type.Text = IsTextNumeric(Pulse, DFD.TX.mode.Value)
         ReportData.TX.mode.Value = Lbl_Type.Text
         Lbl_TxWidth.Text = DFD.TX.Width.Value
         ' When a Damping value exists, it is shown under the Damping tag and read through the
@@ -80,7 +80,7 @@ Partial Public Class Frm_Waveform
         ' used.
         If DFD.TX.Damping.Value <> "N/A" Then
             Lbl_Edge_Name.Text = DFD.TX.Damping.Tag
-            Lbl_Edge.Text = Volts(CType(DFD.TX.Damping.Value, Integer))
+            Lbl_Edge.Text = IsTextNumeric(Volts, DFD.TX.Damping.Value)
             ReportData.TX.Damping.Value = Lbl_Edge.Text
         Else
             Lbl_Edge_Name.Text = DFD.TX.Edge.Tag
@@ -93,18 +93,17 @@ Partial Public Class Frm_Waveform
             Lbl_Volts.Text = "N/A"
             ReportData.TX.Volts.Value = Lbl_Volts.Text
         Else
-            Lbl_Volts.Text = Volts(CType(DFD.TX.Volts.Value, Integer))
+            Lbl_Volts.Text = IsTextNumeric(Volts, DFD.TX.Volts.Value)
             ReportData.TX.Volts.Value = Lbl_Volts.Text
         End If
-
-        ReportData.AMP = DFD.AMP
 
         If DFD.AMP.Detector.Value = "N/A" Then
 
         End If
 
         ' "N/A" states are set to 0 so the Val tests below treat those gates as off. This must run
-        ' before the tests.
+        ' before the tests, on this call's own copy of the gates, so the stored codes stay.
+        DFD.GATE = CType(DFD.GATE.Clone(), GATEType())
         If DFD.GATE(0).State.Value = "N/A" Then DFD.GATE(0).State.Value = 0
         If DFD.GATE(1).State.Value = "N/A" Then DFD.GATE(1).State.Value = 0
         If DFD.GATE(2).State.Value = "N/A" Then DFD.GATE(2).State.Value = 0
@@ -159,7 +158,7 @@ Partial Public Class Frm_Waveform
             Lbl_IFT_Level.Text = DFD.GATE(2).Level.Value
         Else
             GrpBox_GateIFT.Visible = False
-            Lbl_IFT_State.Text = DFD.GATE(2).State.Value
+            Lbl_IFT_State.Text = "Off"
             ReportData.GATE(2).State.Value = Lbl_IFT_State.Text
             Lbl_IFT_Start.Text = ""
             Lbl_IFT_Stop.Text = ""
@@ -188,7 +187,7 @@ Partial Public Class Frm_Waveform
         Lbl_Distance.Text = DFD.MEAS.Distance.Value
 
         If DFD.MEAS.height.Value <> "" Then
-            If Val(CType(DFD.MEAS.height.Value, Double) >= 2000) Then
+            If Val(DFD.MEAS.height.Value) >= 2000 Then
                 Lbl_Height.Text = "--"
                 ReportData.MEAS.height.Value = Lbl_Height.Text
             Else

@@ -141,7 +141,7 @@ Partial Public Class Frm_Waveform
                                 Notename = CStr(j) + " - " + Temp
                                 Nd.Text = Notename
                             Else
-                                Notename = CStr(j) + " - " + "BScan " + CStr(PCDataFile(l).DFDBScan(j).Notes.Label.Value)
+                                Notename = CStr(j) + " - " + "BScan " + CStr(j)
                                 Nd.Text = Notename
                             End If
                             Nd.ImageIndex = 1

@@ -177,11 +177,12 @@ Partial Public Class Frm_Waveform
 
 
     ''' <summary>
-    ''' Runs on double-click. Nodes with no Tag are ignored, and so are B-scans that are not valid.
+    ''' Runs on double-click. A click with no node selected, nodes with no Tag and B-scans that are
+    ''' not valid are ignored.
     ''' </summary>
     Private Sub Trv_BScans_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Trv_BScans.DoubleClick
         'Load Selected BScan to a display 
-        If Trv_BScans.SelectedNode.Tag <> Nothing Then
+        If Trv_BScans.SelectedNode IsNot Nothing AndAlso Trv_BScans.SelectedNode.Tag <> Nothing Then
             SelectedNode = Trv_BScans.SelectedNode.Tag
             ' The tree tags each B-scan "file,B-scan", e.g. "1,3" for B-scan 3 of file 1.
             Dim DFDBScan() As T_BScanStore = PCDataFile(CInt(Split(SelectedNode, ",")(0))).DFDBScan
@@ -234,7 +235,7 @@ Partial Public Class Frm_Waveform
     Private Sub Trv_Alogs_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Trv_Alogs.MouseDown
         If Trv_Alogs.SelectedIndex <> -1 AndAlso e.Button = Windows.Forms.MouseButtons.Right Then
             If Trv_Alogs.SelectedNode.Level = 0 Then
-                Ctx_StoreDelete.Show(Me, e.Location)
+                Ctx_StoreDelete.Show(Trv_Alogs, e.Location)
             ElseIf Trv_Alogs.SelectedIndex > 0 Then
             End If
         End If

@@ -179,7 +179,7 @@ Namespace DevComponents.AdvTree
             Dim hit As TreeNode = m_Tree.GetNodeAt(e.Location)
             If hit IsNot Nothing Then m_Tree.SelectedNode = hit
             If e.Clicks = 2 Then
-                If hit IsNot Nothing Then RaiseEvent DoubleClick(Me, e)
+                RaiseEvent DoubleClick(Me, e)
             Else
                 RaiseEvent MouseDown(Me, e)
             End If

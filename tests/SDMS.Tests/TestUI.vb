@@ -17,16 +17,21 @@ Public Module TestUI
     ''' <summary>The text of each message box shown, in order.</summary>
     Public ReadOnly Messages As New List(Of String)
 
-    ''' <summary>Runs Action on the user-interface thread and waits for it; its exception is rethrown.</summary>
+    ''' <summary>An exception that escaped one of the program's event handlers, such as a paint, during the last Run.</summary>
+    Private Unhandled As Exception
+
+    ''' <summary>Runs Action on the user-interface thread and waits for it; its exception, or one that escaped a handler, is rethrown.</summary>
     Public Sub Run(ByVal Action As Action)
         Start()
         Dim Failure As Exception = Nothing
         Marshaller.Invoke(Sub()
+                              Unhandled = Nothing
                               Try
                                   Action()
                               Catch ex As Exception
                                   Failure = ex
                               End Try
+                              If Failure Is Nothing Then Failure = Unhandled
                           End Sub)
         If Failure IsNot Nothing Then Throw New Exception(Failure.Message, Failure)
     End Sub
@@ -147,6 +152,7 @@ Public Module TestUI
         Dim Closer As New Windows.Forms.Timer With {.Interval = 100}
         AddHandler Closer.Tick, AddressOf CloseDialogs
         Closer.Start()
+        AddHandler Application.ThreadException, Sub(s, e) Unhandled = e.Exception
         Ready.Set()
         Application.Run()
     End Sub

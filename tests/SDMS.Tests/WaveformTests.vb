@@ -110,6 +110,7 @@ Public Class WaveformTests
                        TestUI.DoubleClickNode(Screen.Trv_BScans, BScan)
                        Assert.True(Screen.TAB_GATES.Visible)
                        Assert.Equal({"On", "5"}, {Screen.Lbl_G1_State.Text, Screen.Lbl_G1_Start.Text})
+                       Assert.Equal("Full Rectification", ReportData.AMP.Detector.Value)
                        Assert.Equal("1", PCDataFile(1).DFDBScan(2).GATE(0).State.Value)
                        Main.Set_DFDConnected_State(False)
                    End Sub)
@@ -144,6 +145,29 @@ Public Class WaveformTests
                        Assert.Equal({"Range", "Delay", "Velocity"}, {Screen.Lbl_CP_Range.Text, Screen.Lbl_CP_Delay.Text, Screen.Lbl_CP_Velocity.Text})
                        TestUI.DoubleClickNode(Screen.Atv_Panels, Screen.Atv_Panels.Nodes(1).Nodes(0))
                        Assert.Equal("Nozzle scan", Screen.Txt_Label.Text)
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub APanelShowsSettingsThatAreNotAvailableOrEmptyAndItsAgcOn()
+        Dim Marked As String = Path.Combine(TestUI.NewFolder(), "marked.dfd")
+        File.WriteAllText(Marked, File.ReadAllText(TestUI.DataFile("example.dfd")).Replace("TX.Volts=2", "TX.Volts=N/A").Replace(
+                          "MEAS.height=1500", "MEAS.height=N/A").Replace("AGC.mode=0", "AGC.mode=1").Replace("VIDEO.Colour=0", "VIDEO.Colour="))
+        TestUI.Run(Sub()
+                       ReadDatafromFile(Marked, 0)
+                       ' A click on a viewport of the split view shows its alog's settings alone.
+                       Main.Btn_SplitView.RaiseClick()
+                       TestUI.DropOnWaveform("A,0,1", New Point(600, 300))
+                       GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(
+                           Screen.Pic_ViewPort4, New Object() {EventArgs.Empty})
+                       Assert.Equal({"On", "N/A"}, {Screen.Lbl_AGC_Mode.Text, Screen.Lbl_Height.Text})
+                       Main.Btn_CalibrationView.RaiseClick()
+                       Screen.Btn_Panels_Panel.RaiseClick()
+                       TestUI.DoubleClickNode(Screen.Atv_Panels, Screen.Atv_Panels.Nodes(0).Nodes(0).Nodes(0))
+                       Assert.Equal({"N/A", "N/A", "N/A"}, {Screen.Lbl_Volts.Text, Screen.Txt_CP_Volts.Text, ReportData.TX.Volts.Value})
+                       Assert.Equal({"N/A", "N/A"}, {Screen.Lbl_Height.Text, Screen.Txt_CP_Height.Text})
+                       Assert.True(Screen.TAB_AGC.Visible)
+                       Assert.Equal({"On", "On"}, {Screen.Lbl_AGC_Mode.Text, ReportData.AGC.mode.Value})
                    End Sub)
     End Sub
 
