@@ -339,7 +339,7 @@ Partial Public Class Frm_MainContainer
         Dim FileNameParts() As String
         Dim DFDIdx As Integer
         Dim ContainerIdx As Integer
-        Dim Started As New List(Of String)
+        Dim Started As New HashSet(Of String)
 
         Filename = ""
 
@@ -365,14 +365,10 @@ Partial Public Class Frm_MainContainer
                     Filename = Dlg_DirectorySelect.SelectedPath & "\" & FileNameParts(FileNameParts.GetUpperBound(0))
                     Filename = Filename & ".dfd"
 
-                    ' A loaded slot's target file is removed before its data is written, once per
-                    ' save: a later slot of the same name adds its records to that file.
-                    If PCDataFile(DFDIdx).IsLoaded AndAlso Not Started.Contains(Filename) Then
-                        Call Utils.RemoveOldFile(Filename)
-                        Started.Add(Filename)
-                    End If
-
                     If PCDataFile(DFDIdx).IsLoaded = True Then
+                        ' The target file is removed before the first slot of its name is written in
+                        ' this save; a later slot of the same name adds its records to that file.
+                        If Started.Add(Filename) Then Call Utils.RemoveOldFile(Filename)
                         ' Index 0 of each container array is never saved, because the loops start
                         ' at 1.
                         For ContainerIdx = 1 To PCDataFile(DFDIdx).Panels.GetUpperBound(0)

@@ -102,12 +102,13 @@ Partial Public Class Frm_Waveform
         End If
 
         ' "N/A" states are set to 0 so the Val tests below treat those gates as off. This must run
-        ' before the tests, on this call's own copy of the gates, so the stored codes stay.
+        ' before the tests, on this call's own copy of the gates, which the report then takes, so
+        ' the stored codes stay.
         DFD.GATE = CType(DFD.GATE.Clone(), GATEType())
         If DFD.GATE(0).State.Value = "N/A" Then DFD.GATE(0).State.Value = 0
         If DFD.GATE(1).State.Value = "N/A" Then DFD.GATE(1).State.Value = 0
         If DFD.GATE(2).State.Value = "N/A" Then DFD.GATE(2).State.Value = 0
-        ReportData.GATE = CType(DFD.GATE.Clone(), GATEType())
+        ReportData.GATE = DFD.GATE
 
         ' Val gives 0 for non-numeric text, so only a positive state turns a gate on. The tab is
         ' shown if any of the three gates is on.
