@@ -1,6 +1,5 @@
 Option Strict Off
 Option Explicit On
-Imports VB = Microsoft.VisualBasic
 Imports System.IO
 Partial Public Class Frm_MainContainer
     Inherits System.Windows.Forms.Form
@@ -137,7 +136,7 @@ Partial Public Class Frm_MainContainer
         CurrentDisplayed = Frm_UpdateFirmware
         Frm_UpdateFirmware.Show()
         ' Arguments run TransferView, APB_View, Thickness, AdvThickness, Upgrade, AdvThickView,
-        ' KesOptions, so only the upgrades tab stays visible.
+        ' Options, so only the upgrades tab stays visible.
         DisplayMenuTabs(False, False, False, False, True, False, False)
     End Sub
 
@@ -227,11 +226,8 @@ Partial Public Class Frm_MainContainer
 
     End Sub
 
-    Private Sub cmb_Languages_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmb_Languages.SelectedIndexChanged
+    Private Sub cmb_Languages_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmb_Languages.SelectedIndexChanged
         Dim LangString As String
-        Dim MsgBody As String
-        Dim CurrentCulture As System.Globalization.CultureInfo
-        Dim Dummy As VB.MsgBoxResult
 
         ' SelectedIndexChanged also fires when the combo is set during start-up. This guard stops
         ' that from saving a language or asking for a restart.
@@ -257,14 +253,11 @@ Partial Public Class Frm_MainContainer
         ' The UI culture shares the same culture object, so resource lookup and number and date
         ' formatting stay in step.
         System.Threading.Thread.CurrentThread.CurrentUICulture = System.Threading.Thread.CurrentThread.CurrentCulture
-        CurrentCulture = System.Threading.Thread.CurrentThread.CurrentCulture
 
         ' The message is read after the UI culture has changed, so it comes from the newly chosen
         ' language's resources.
-        MsgBody = My.Resources.RS_Lang_ChangeMessage
-        Dummy = MsgBox(MsgBody, MsgBoxStyle.YesNo)
         ' Any answer other than Yes keeps this process running with the setting already stored.
-        If Dummy = vbYes Then
+        If MsgBox(My.Resources.RS_Lang_ChangeMessage, MsgBoxStyle.YesNo) = vbYes Then
 
             Application.Restart()
 
@@ -284,22 +277,16 @@ Partial Public Class Frm_MainContainer
     End Sub
 
     Private Sub Btn_DeleteAllPanels_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Btn_DeleteAllPanels.Click
-        Dim Dummy As VB.MsgBoxResult
-
-        Dummy = MsgBox(My.Resources.RS_Confirm_Panel_Delete_DFD, MsgBoxStyle.OkCancel)
         ' Only OK clears. Cancel or closing the box leaves the panels as they are.
-        If Dummy = vbOK Then
+        If MsgBox(My.Resources.RS_Confirm_Panel_Delete_DFD, MsgBoxStyle.OkCancel) = vbOK Then
             Call Frm_TransferView.ClearAll_DFDPanels()
         End If
 
     End Sub
 
     Private Sub Btn_DeleteAllAlogs_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Btn_DeleteAllAlogs.Click
-        Dim Dummy As VB.MsgBoxResult
-
-        Dummy = MsgBox(My.Resources.RS_Confirm_Alog_Delete_DFD, MsgBoxStyle.OkCancel)
         ' Only OK clears. Cancel or closing the box leaves the Alogs as they are.
-        If Dummy = vbOK Then
+        If MsgBox(My.Resources.RS_Confirm_Alog_Delete_DFD, MsgBoxStyle.OkCancel) = vbOK Then
             Call Frm_TransferView.ClearAll_DFDAlogs()
         End If
 
@@ -436,7 +423,7 @@ Partial Public Class Frm_MainContainer
     Public Sub DisplayMenuTabs(Optional ByVal TransferView As Boolean = False, Optional ByVal APB_View As Boolean = False, _
                                Optional ByVal Thickness As Boolean = False, Optional ByVal AdvThickness As Boolean = False, _
                                Optional ByVal Upgrade As Boolean = False, Optional ByVal AdvThickView As Boolean = False, _
-                               Optional ByVal KesOptions As Boolean = False)
+                               Optional ByVal Options As Boolean = False)
 
         ' Each call sets all seven tabs, so any flag a caller leaves out hides that tab.
         Rtab_Transfer.Visible = TransferView
@@ -445,7 +432,7 @@ Partial Public Class Frm_MainContainer
         RTab_AdvThickness.Visible = AdvThickness
         RTab_Thickness.Visible = Thickness
         RTab_InspectionPView.Visible = AdvThickView
-        RTab_Options.Visible = KesOptions
+        RTab_Options.Visible = Options
         Rib_MainMenu.Refresh()
     End Sub
 
@@ -474,7 +461,6 @@ Partial Public Class Frm_MainContainer
         ' Cmb_InspectionPlans_ItemsIndex. That array maps each combo position to an
         ' InspectionPlans index.
         ItemIndex = Cmb_InspectionPlans.Items.Count
-        Dim LookUp(ItemIndex) As Integer
 
         ' Once GetMaxInspectionPlans items are listed, further plans are skipped without notice.
         If ItemIndex < GetMaxInspectionPlans() Then
@@ -492,16 +478,14 @@ Partial Public Class Frm_MainContainer
     End Sub
 
     Private Sub Cmb_InspectionPlans_Expand(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cmb_InspectionPlans.ExpandChange
-        Dim ItemCount As Integer
         Dim Index As Integer
 
         ' The list is rebuilt on every expand so it matches the plans currently loaded. Map
         ' entries past the new count keep old values, but no item points at them.
         If Cmb_InspectionPlans.Expanded Then
             Cmb_InspectionPlans.Items.Clear()
-            ItemCount = 0
-            ' The range 0 to 100 is inclusive, so InspectionPlans needs at least 101 elements.
-            For Index = 0 To 100
+            ' The range 0 to MaxInspectionPlans is inclusive, as is the size of InspectionPlans.
+            For Index = 0 To MaxInspectionPlans
                 If InspectionPlans(Index).IsValid Then
                     Cmb_InspectionPlans_AddItem(Index)
                 End If
@@ -585,10 +569,7 @@ Partial Public Class Frm_MainContainer
 
 
     Private Sub Btn_ClearLoadedPlans_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_ClearLoadedPlans.Click
-        Dim Dummy As VB.MsgBoxResult
-
-        Dummy = MsgBox(My.Resources.RS_ConfirmDelete, MsgBoxStyle.OkCancel)
-        If Dummy = vbOK Then
+        If MsgBox(My.Resources.RS_ConfirmDelete, MsgBoxStyle.OkCancel) = vbOK Then
             Frm_InspectionPlan.ClearPlans()
         End If
 
@@ -819,11 +800,7 @@ Partial Public Class Frm_MainContainer
 
         Btn_DataView.Checked = True
         ' Min/max view is only offered when alarms are set. Range view is always offered.
-        If AlarmsSet = True Then
-            Btn_MinMaxView.Enabled = True
-        Else
-            Btn_MinMaxView.Enabled = False
-        End If
+        Btn_MinMaxView.Enabled = AlarmsSet
         Btn_RangeView.Enabled = True
 
 

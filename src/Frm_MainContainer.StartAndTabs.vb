@@ -22,10 +22,7 @@ Partial Public Class Frm_MainContainer
     ''' </summary>
     Public Sub New()
         Dim CultStr As String
-        Dim CultStr2 As String
         CultStr = My.Settings.LangString
-
-        CultStr2 = ""
 
         If CultStr = "" Then
             CultStr = "en-GB"
@@ -42,9 +39,7 @@ Partial Public Class Frm_MainContainer
         InitializeComponent()
     End Sub
 
-    Private Sub SDMS2_Main_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-
-        Dim ResourceManager As New System.ComponentModel.ComponentResourceManager(GetType(Frm_MainContainer))
+    Private Sub Frm_MainContainer_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         My.Application.ChangeUICulture(My.Settings.LangString)
         Load_Unit_Names()
@@ -69,9 +64,7 @@ Partial Public Class Frm_MainContainer
         Btn_SaveFile.Visible = False
         Btn_SaveFile_IPOnly.Visible = True
         Btn_SaveFile_IPOnly.Enabled = False
-        ' The saved theme is stored as a number and cast back to the DotNetBar colour-scheme
-        ' enumeration.
-        Rib_MainMenu.Office2007ColorTable = CType(My.Settings.Theme, DevComponents.DotNetBar.Rendering.eOffice2007ColorScheme)
+        Rib_MainMenu.Office2007ColorTable = My.Settings.Theme
         Rib_MainMenu.SelectedRibbonTabItem = RTab_Settings
         Frm_SDMS3HomePage.Size = Pnl_SDMS3MainControl.Size
         ' TopLevel must be False before Parent is set, because a top-level form cannot be placed
@@ -257,7 +250,7 @@ Partial Public Class Frm_MainContainer
         Frm_TransferView.Show()
     End Sub
 
-    Private Sub RTab_Thickness_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RTab_AdvThickness.Click
+    Private Sub RTab_AdvThickness_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RTab_AdvThickness.Click
         RTab_Thickness_Display()
     End Sub
 
@@ -325,11 +318,7 @@ Partial Public Class Frm_MainContainer
     Private Sub Btn_FileSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_FileSave.Click
 
         ' Nothing is saved while the waveform view is shown; otherwise slot 0 is saved.
-        If CurrentDisplayed.Name = "Frm_Waveform" Then
-
-        Else
-            Save_DFDStruct_to_File(0)
-        End If
+        If CurrentDisplayed.Name <> "Frm_Waveform" Then Save_DFDStruct_to_File(0)
     End Sub
 
     Private Sub SaveALL_DFDStruct_to_File()
@@ -374,13 +363,13 @@ Partial Public Class Frm_MainContainer
                         For ContainerIdx = 1 To PCDataFile(DFDIdx).Panels.GetUpperBound(0)
                             If PCDataFile(DFDIdx).Panels(ContainerIdx).IsValid Then
                                 ' Every container of the slot goes to the same file, in this
-                                ' order: panels (type 0), then alogs (type 1), then B-scans.
-                                Call SaveToTextFile(PCDataFile(DFDIdx).Panels(ContainerIdx), 0, Filename)
+                                ' order: panels, then alogs, then B-scans.
+                                Call SaveToTextFile(PCDataFile(DFDIdx).Panels(ContainerIdx), SNames.Panel, Filename)
                             End If
                         Next
                         For ContainerIdx = 1 To PCDataFile(DFDIdx).Alogs.GetUpperBound(0)
                             If PCDataFile(DFDIdx).Alogs(ContainerIdx).IsValid Then
-                                Call SaveToTextFile(PCDataFile(DFDIdx).Alogs(ContainerIdx), 1, Filename)
+                                Call SaveToTextFile(PCDataFile(DFDIdx).Alogs(ContainerIdx), SNames.Alog, Filename)
                             End If
                         Next
                         For ContainerIdx = 1 To PCDataFile(DFDIdx).DFDBScan.GetUpperBound(0)

@@ -59,8 +59,7 @@ Partial Public Class Frm_MainContainer
     Private Sub Btn_Help_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Help.Click
         ' The help file is expected beside the executable, and Process.Start opens it with the
         ' shell's associated viewer.
-        Dim PathtoReadME As String = Application.StartupPath & "\SDMS3.chm"
-        System.Diagnostics.Process.Start(PathtoReadME)
+        System.Diagnostics.Process.Start(Application.StartupPath & "\SDMS3.chm")
     End Sub
 
     Private Sub RTab_InspectionPView_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RTab_InspectionPView.Click
@@ -107,8 +106,8 @@ Partial Public Class Frm_MainContainer
 
     End Sub
 
-    Public Sub Set_RBar_Active(ByVal Rbar As DevComponents.DotNetBar.RibbonPanel, ByVal State As Boolean)
-        Rbar.Enabled = State
+    Public Sub Set_RBar_Active(ByVal Panel As DevComponents.DotNetBar.RibbonPanel, ByVal State As Boolean)
+        Panel.Enabled = State
     End Sub
 
 
@@ -137,7 +136,6 @@ Partial Public Class Frm_MainContainer
     Private Sub Btn_KeepTrace_CheckedChanged(ByVal sender As Object, ByVal e As DevComponents.DotNetBar.CheckBoxChangeEventArgs) Handles Btn_KeepTrace.CheckedChanged
         If Btn_KeepTrace.Checked = True Then
             Dim sFileName As String = "trace.log"
-            Dim oWrite As StreamWriter = Nothing
             ' The relative name resolves against the current working directory, not the startup
             ' folder. Only an existing log is reset, and unchecking the box leaves it untouched.
             If IO.File.Exists(sFileName) Then
