@@ -8,7 +8,7 @@ Partial Public Class Frm_Waveform
         On Error Resume Next
         ' In each table, the position is the stored numeric code. For example, Detector code 3
         ' reads "RF" and Volts code 2 reads "200V".
-        Dim Detectors() As String = {"1MHz", "2.25MHz", "5MHz", "10MHz", "15MHz", "Wide"}
+        Dim Frequencies() As String = {"1MHz", "2.25MHz", "5MHz", "10MHz", "15MHz", "Wide"}
         Dim Detector() As String = {"-Ve HW", "+Ve HW", "Full Rectification", "RF"}
         Dim Volts() As String = {"100V", "150V", "200V", "250V", "300V", "350V", "400V", "450"}
         Dim Measures() As String = {"Monitor", "Depth", "E-E", "TRIG", "G1-G2", "F-F", "Rubbish"}
@@ -17,23 +17,23 @@ Partial Public Class Frm_Waveform
         ' On.
         Dim Meas_HUD() As String = {"Off", "On", "On", "On", "On", "On", "On", "On", "On", "On", "On"}
         Dim Meas_HUD2() As String = {"Off", "Beampath distance", "Surface Distance", "Depth", "Height", "F-F"}
-        Dim Gate_Hold() As String = {"Off", "-", "On"}
-        Dim Gate_Trigger() As String = {"DAC", "DAC & -6/-12dB", "DAC & -6/-14dB", "DAC & -2/-6/-10dB", "DAC & -2dB", "DAC & -6dB", "DAC & -10dB"}
-        Dim Gate_Trigger2() As String = {"DAC", "DAC -2dB", "DAC -6dB", "DAC -10dB", "DAC -12dB", "DAC -14dB", "Gate Trigger"}
-        Dim Gate_Reference() As String = {"Off", "Set AWS reference level", "On"}
+        Dim DAC_Mode() As String = {"Off", "-", "On"}
+        Dim DAC_Curve() As String = {"DAC", "DAC & -6/-12dB", "DAC & -6/-14dB", "DAC & -2/-6/-10dB", "DAC & -2dB", "DAC & -6dB", "DAC & -10dB"}
+        Dim DAC_Trigger() As String = {"DAC", "DAC -2dB", "DAC -6dB", "DAC -10dB", "DAC -12dB", "DAC -14dB", "Gate Trigger"}
+        Dim AWS_Mode() As String = {"Off", "Set AWS reference level", "On"}
         Dim Units() As String = {"Metric", "Imperial", "Microseconds"}
         Dim Click() As String = {"Off", "Key Click", "Wheel Click", "Both"}
         Dim Smooth() As String = {"Off", "Smooth", "Fill"}
         Dim Alarm() As String = {"On", "Off"}
         Dim Screen_Type() As String = {"PAL", "NTSC"}
         Dim Graticule() As String = {"Off", "Full", "Sparse", "50%", "1/2 Skip", ""}
-        Dim Edge() As String = {"50", "400"}
-        Dim Freq() As String = {"OFF", "REF", "ON"}
-        Dim Freeze() As String = {"On", "Off"}
-        Dim Probe_mode() As String = {"Backwall", "Flat Bottom", "Side drilled hole"}
-        Dim Gate_Mode() As String = {"Trigger on curve", "", "", "", "", "", "Trigger on Gate"}
-        Dim UtilityDone() As String = {"Off", "Set Probe", "Set Attenuation", "Set Reference", "Set Signal", "On"}
-        Dim SBStates() As String = {"Off", "", "On"}
+        Dim Damping() As String = {"50", "400"}
+        Dim API_State() As String = {"OFF", "REF", "ON"}
+        Dim TCG_Curve() As String = {"On", "Off"}
+        Dim Ref_Type() As String = {"Backwall", "Flat Bottom", "Side drilled hole"}
+        Dim AVG_Trigger() As String = {"Trigger on curve", "", "", "", "", "", "Trigger on Gate"}
+        Dim AVG_Mode() As String = {"Off", "Set Probe", "Set Attenuation", "Set Reference", "Set Signal", "On"}
+        Dim TCG_Mode() As String = {"Off", "", "On"}
 
         ' These calls come before the section copies below, so the copies are not undone by them.
         InitialiseDFDTypeStruct(ReportData)
@@ -97,9 +97,6 @@ Partial Public Class Frm_Waveform
             ReportData.TX.Volts.Value = Lbl_Volts.Text
         End If
 
-        If DFD.AMP.Detector.Value = "N/A" Then
-
-        End If
 
         ' "N/A" states are set to 0 so the Val tests below treat those gates as off. This must run
         ' before the tests, on this call's own copy of the gates, which the report then takes, so

@@ -17,15 +17,15 @@ Partial Public Class Frm_Waveform
         ' inserted or reordered.
         Dim tmp_Det() As String = New String() {"-Ve HW", "+Ve HW", "Full Rectification", "RF"}
         Dim tmp_TXVoltage() As String = New String() {"100V", "150V", "200V", "250V", "300V", "350V", "400V", "450"}
-        Dim tmp_TrigMode() As String = New String() {"Monitor", "Depth", "E-E", "TRIG", "G1-G2", "F-F"}
+        Dim tmp_MeasMode() As String = New String() {"Monitor", "Depth", "E-E", "TRIG", "G1-G2", "F-F"}
         Dim tmp_Contour() As String = New String() {"Flat", "Concave", "Convex"}
         ' Code 0 reads Off and codes 1 to 10 all read On; the repeats keep each code at its own
         ' position.
         Dim tmp_HUD() As String = New String() {"Off", "On", "On", "On", "On", "On", "On", "On", "On", "On", "On"}
         Dim tmp_HUD2() As String = New String() {"Off", "Beampath distance", "Surface Distance", "Depth", "Height", "F-F"}
-        Dim tmp_Distance() As String = New String() {"Off", "-", "On"}
-        Dim tmp_TCG() As String = New String() {"DAC", "DAC & -6/-12dB", "DAC & -6/-14dB", "DAC & -2/-6/-10dB", "DAC & -2dB", "DAC & -6dB", "DAC & -10dB"}
-        Dim tmp_TCG_Slope() As String = New String() {"DAC", "DAC -2dB", "DAC -6dB", "DAC -10dB", "DAC -12dB", "DAC -14dB", "Gate Trigger"}
+        Dim tmp_DACMode() As String = New String() {"Off", "-", "On"}
+        Dim tmp_DACCurve() As String = New String() {"DAC", "DAC & -6/-12dB", "DAC & -6/-14dB", "DAC & -2/-6/-10dB", "DAC & -2dB", "DAC & -6dB", "DAC & -10dB"}
+        Dim tmp_DACTrigger() As String = New String() {"DAC", "DAC -2dB", "DAC -6dB", "DAC -10dB", "DAC -12dB", "DAC -14dB", "Gate Trigger"}
         Dim tmp_AWS() As String = New String() {"Off", "Set AWS reference level", "On"}
         Dim tmp_Units() As String = New String() {"Metric", "Imperial", "Microseconds"}
         Dim tmp_Click() As String = New String() {"Off", "Key Click", "Wheel Click", "Both"}
@@ -33,15 +33,15 @@ Partial Public Class Frm_Waveform
         Dim tmp_Alarm() As String = New String() {"On", "Off"}
         Dim tmp_ScreenType() As String = New String() {"PAL", "NTSC"}
         Dim tmp_Graticule() As String = New String() {"Off", "Full", "Sparse", "50%", "1/2 Skip", ""}
-        ' Also used below to turn the TX damping code into text.
-        Dim tmp_Range() As String = New String() {"50", "400"}
-        Dim tmp_DACSwitch() As String = New String() {"OFF", "REF", "ON"}
-        Dim tmp_DispOnScreen() As String = New String() {"On", "Off"}
+        ' Used below to turn the TX damping code into text.
+        Dim tmp_Damping() As String = New String() {"50", "400"}
+        Dim tmp_APIState() As String = New String() {"OFF", "REF", "ON"}
+        Dim tmp_TCGCurve() As String = New String() {"On", "Off"}
         Dim tmp_Reference() As String = New String() {"Backwall", "Flat Bottom", "Side drilled hole"}
         ' The empty entries hold codes 1 to 5, so code 6 still reads Trigger on Gate.
-        Dim tmp_FM_TOFD_Throwback() As String = New String() {"Trigger on curve", "", "", "", "", "", "Trigger on Gate"}
-        Dim tmp_Pat() As String = New String() {"Off", "Set Probe", "Set Attenuation", "Set Reference", "Set Signal", "On"}
-        Dim tmp_Corr() As String = New String() {"Off", "", "On"}
+        Dim tmp_AVGTrigger() As String = New String() {"Trigger on curve", "", "", "", "", "", "Trigger on Gate"}
+        Dim tmp_AVGMode() As String = New String() {"Off", "Set Probe", "Set Attenuation", "Set Reference", "Set Signal", "On"}
+        Dim tmp_TCGMode() As String = New String() {"Off", "", "On"}
 
         ' Runs before the section copies below, which then overwrite whole sections of ReportData.
         InitialiseDFDTypeStruct(ReportData)
@@ -83,7 +83,7 @@ Partial Public Class Frm_Waveform
         ' back.
         If DFD.TX.Damping.Value <> "N/A" Then
             Lbl_CP_Edge.Text = DFD.TX.Damping.Tag
-            Txt_CP_Edge.Text = IsTextNumeric(tmp_Range, DFD.TX.Damping.Value)
+            Txt_CP_Edge.Text = IsTextNumeric(tmp_Damping, DFD.TX.Damping.Value)
             ReportData.TX.Damping.Value = Lbl_Edge.Text
         Else
             Lbl_CP_Edge.Text = DFD.TX.Edge.Tag
@@ -99,11 +99,9 @@ Partial Public Class Frm_Waveform
             Txt_CP_Volts.Text = IsTextNumeric(tmp_TXVoltage, DFD.TX.Volts.Value)
             ReportData.TX.Volts.Value = Lbl_Volts.Text
         End If
-        If DFD.AMP.Detector.Value = "N/A" Then
-        End If
         ' Same rule as above: copy the whole MEAS section before writing single fields into it.
         ReportData.MEAS = DFD.MEAS
-        Txt_CP_Mode.Text = IsTextNumeric(tmp_TrigMode, DFD.MEAS.mode.Value)
+        Txt_CP_Mode.Text = IsTextNumeric(tmp_MeasMode, DFD.MEAS.mode.Value)
         ReportData.MEAS.mode.Value = Lbl_MeasMode.Text
         Txt_CP_Trig.Text = IsTextNumeric(tmp_Contour, DFD.MEAS.Trigger.Value)
         ReportData.MEAS.Trigger.Value = Lbl_Trig_mode.Text

@@ -18,7 +18,7 @@ Partial Public Class Frm_Waveform
         ' Code 0 is "Off" and codes 1 to 10 all read "On". TMin also uses this table.
         Dim HUD() As String = {"Off", "On", "On", "On", "On", "On", "On", "On", "On", "On", "On"}
         Dim HUD2() As String = {"Off", "Beampath distance", "Surface Distance", "Depth", "Height", "F-F"}
-        Dim TCGMODE() As String = {"Off", "-", "On"}
+        Dim DACMODE() As String = {"Off", "-", "On"}
         Dim DAC_Curve() As String = {"DAC", "DAC & -6/-12dB", "DAC & -6/-14dB", "DAC & -2/-6/-10dB", "DAC & -2dB", "DAC & -6dB", "DAC & -10dB"}
         Dim DAC_Trigger() As String = {"DAC", "DAC -2dB", "DAC -6dB", "DAC -10dB", "DAC -12dB", "DAC -14dB", "Gate Trigger"}
         Dim AWSMODE() As String = {"Off", "Set AWS reference level", "On"}
@@ -29,8 +29,8 @@ Partial Public Class Frm_Waveform
         Dim TV() As String = {"PAL", "NTSC"}
         Dim GRA() As String = {"Off", "Full", "Sparse", "50%", "1/2 Skip", ""}
         Dim DAMPING() As String = {"50", "400"}
-        Dim REFTYPE() As String = {"OFF", "REF", "ON"}
-        Dim OUTLIER() As String = {"On", "Off"}
+        Dim APISTATE() As String = {"OFF", "REF", "ON"}
+        Dim TCGCURVE() As String = {"On", "Off"}
         Dim REF() As String = {"Backwall", "Flat Bottom", "Side drilled hole"}
         ' Only code 0 and code 6 have text. Codes 1 to 5 give an empty string.
         Dim AVG_Trigger() As String = {"Trigger on curve", "", "", "", "", "", "Trigger on Gate"}
@@ -97,8 +97,6 @@ Partial Public Class Frm_Waveform
         Else
             Lbl_Volts.Text = IsTextNumeric(VOLTS, DFD.TX.Volts.Value)
             ReportData.TX.Volts.Value = Lbl_Volts.Text
-        End If
-        If DFD.AMP.Detector.Value = "N/A" Then
         End If
         ' A gate whose state is "N/A" is set to 0 in DFD, so it counts as off for the tab and
         ' group box checks below.
@@ -201,13 +199,13 @@ Partial Public Class Frm_Waveform
         Lbl_Xoff.Text = DFD.MEAS.Offset.Value
         Lbl_TXPRFMax.Text = DFD.TX.PRFMax.Value
 
-        ' The DAC tab shows only when the mode is exactly "2", which TCGMODE reads as "On". Any
+        ' The DAC tab shows only when the mode is exactly "2", which DACMODE reads as "On". Any
         ' other value, including "N/A", hides the tab and leaves the report's DAC fields as
         ' copied.
         If DFD.DAC.mode.Value = "2" Then 'Stretch for Special DAC Enable
 
             TAB_DAC.Visible = True
-            Lbl_DAC_Mode.Text = IsTextNumeric(TCGMODE, DFD.DAC.mode.Value)
+            Lbl_DAC_Mode.Text = IsTextNumeric(DACMODE, DFD.DAC.mode.Value)
             ReportData.DAC.mode.Value = Lbl_DAC_Mode.Text
             Lbl_DAC_CurveSelect.Text = IsTextNumeric(DAC_Curve, DFD.DAC.CurveSelect.Value)
             ReportData.DAC.CurveSelect.Value = Lbl_DAC_CurveSelect.Text
@@ -227,10 +225,10 @@ Partial Public Class Frm_Waveform
             TAB_DAC.Visible = False
         End If
 
-        ' The API tab shows only when the state is exactly "2", which REFTYPE reads as "ON".
+        ' The API tab shows only when the state is exactly "2", which APISTATE reads as "ON".
         If DFD.API.State.Value = "2" Then 'Stretch for Special API Enable
             TAB_API.Visible = True
-            LBL_API_MODE.Text = IsTextNumeric(REFTYPE, DFD.API.State.Value)
+            LBL_API_MODE.Text = IsTextNumeric(APISTATE, DFD.API.State.Value)
             ReportData.API.State.Value = LBL_API_MODE.Text
             ' Depth indications above 9999 show as "--" in both the label and the report.
             If DFD.API.DepthIndication.Value > 9999 Then
@@ -313,7 +311,7 @@ Partial Public Class Frm_Waveform
 
             Lbl_TCG_Mode.Text = IsTextNumeric(BEAM, DFD.TCG.mode.Value)
             ReportData.TCG.mode.Value = Lbl_TCG_Mode.Text
-            Lbl_TCG_CurveSelect.Text = IsTextNumeric(OUTLIER, DFD.TCG.CurveSelect.Value)
+            Lbl_TCG_CurveSelect.Text = IsTextNumeric(TCGCURVE, DFD.TCG.CurveSelect.Value)
             ReportData.TCG.CurveSelect.Value = Lbl_TCG_CurveSelect.Text
 
             Lbl_TCGDelay.Text = DFD.TCG.Delay.Value
@@ -374,8 +372,6 @@ Partial Public Class Frm_Waveform
             Lbl_Background_Colour.Text = DFD_Screen_Colour(DFD.VIDEO.Colour.Value, 2)
         End If
 
-        Exit Sub
-        Resume Next
     End Sub
 
 #End Region

@@ -16,12 +16,12 @@ Partial Public Class Frm_Waveform
         Dim AllCalTypes() As String = New String() {"Off", "Set Probe", "Set Attenuation", "Set Reference", "Set Signal", "On"}
         ' The "-" entry keeps "On" at position 2, the only DAC mode that shows its tab, so the DAC
         ' mode label reads "On".
-        Dim BeastScanList() As String = New String() {"Off", "-", "On"}
-        Dim AGC_Mode() As String = New String() {"Off", "Beampath distance", "Surface Distance", "Depth", "Height", "F-F"}
+        Dim DAC_ScanList() As String = New String() {"Off", "-", "On"}
+        Dim Meas_HUD2() As String = New String() {"Off", "Beampath distance", "Surface Distance", "Depth", "Height", "F-F"}
         Dim Meas_Mode() As String = New String() {"Monitor", "Depth", "E-E", "TRIG", "G1-G2", "F-F"}
         ' Code 0 reads "Off" and codes 1 to 10 all read "On".
         Dim Meas_Update() As String = New String() {"Off", "On", "On", "On", "On", "On", "On", "On", "On", "On", "On"}
-        Dim AGC_TrigMode() As String = New String() {"Flat", "Concave", "Convex"}
+        Dim Meas_Trig() As String = New String() {"Flat", "Concave", "Convex"}
         Dim Graticule() As String = New String() {"Off", "Full", "Sparse", "50%", "1/2 Skip", ""}
         Dim DAMPlist() As String = New String() {"50", "400"}
         Dim Volt_List() As String = New String() {"100V", "150V", "200V", "250V", "300V", "350V", "400V", "450"}      'Volts
@@ -31,7 +31,7 @@ Partial Public Class Frm_Waveform
         Dim Units() As String = New String() {"Metric", "Imperial", "Microseconds"}
         Dim Click() As String = New String() {"Off", "Key Click", "Wheel Click", "Both"}
         Dim Smoothing() As String = New String() {"Off", "Smooth", "Fill"}
-        Dim Screen_Colour() As String = New String() {"On", "Off"}
+        Dim Alarm() As String = New String() {"On", "Off"}
         Dim Screen_Type() As String = New String() {"PAL", "NTSC"}
         Dim DAC_CurveList() As String = New String() {"DAC", "DAC & -6/-12dB", "DAC & -6/-14dB", "DAC & -2/-6/-10dB", "DAC & -2dB", "DAC & -6dB", "DAC & -10dB"}
         Dim DAC_TriggerList() As String = New String() {"DAC", "DAC -2dB", "DAC -6dB", "DAC -10dB", "DAC -12dB", "DAC -14dB", "Gate Trigger"}
@@ -93,7 +93,7 @@ Partial Public Class Frm_Waveform
         End If
         Txt_CP_Mode.Text = IsTextNumeric(Meas_Mode, DFD.MEAS.mode.Value)
         ReportData.MEAS.mode.Value = Lbl_MeasMode.Text
-        Txt_CP_Trig.Text = IsTextNumeric(AGC_TrigMode, DFD.MEAS.Trigger.Value)
+        Txt_CP_Trig.Text = IsTextNumeric(Meas_Trig, DFD.MEAS.Trigger.Value)
         ReportData.MEAS.Trigger.Value = Lbl_Trig_mode.Text
         ' A Hud of "N/A" leaves both the label and the report field as they were.
         If DFD.MEAS.Hud.Value <> "N/A" Then
@@ -101,10 +101,10 @@ Partial Public Class Frm_Waveform
             ReportData.MEAS.Hud.Value = Lbl_Hud.Text
         End If
         ' This runs after the Hud block, so a usable Hud2 replaces the Hud text and is read
-        ' through the AGC_Mode list instead of Meas_Update. An empty or "N/A" Hud2 leaves the Hud
+        ' through the Meas_HUD2 list instead of Meas_Update. An empty or "N/A" Hud2 leaves the Hud
         ' result in place.
         If DFD.MEAS.Hud2.Value <> "N/A" And DFD.MEAS.Hud2.Value <> vbNullString Then
-            Txt_CP_HUD.Text = IsTextNumeric(AGC_Mode, DFD.MEAS.Hud2.Value)
+            Txt_CP_HUD.Text = IsTextNumeric(Meas_HUD2, DFD.MEAS.Hud2.Value)
             ReportData.MEAS.Hud.Value = Lbl_Hud.Text
         End If
         Txt_CP_Tmin.Text = IsTextNumeric(Meas_Update, DFD.MEAS.TMin.Value)
@@ -197,7 +197,7 @@ Partial Public Class Frm_Waveform
         ' and leaves its labels untouched.
         If DFD.DAC.mode.Value = "2" Then
             TAB_DAC.Visible = True
-            Lbl_DAC_Mode.Text = IsTextNumeric(BeastScanList, DFD.DAC.mode.Value)
+            Lbl_DAC_Mode.Text = IsTextNumeric(DAC_ScanList, DFD.DAC.mode.Value)
             ReportData.DAC.mode.Value = Lbl_DAC_Mode.Text
             Lbl_DAC_CurveSelect.Text = IsTextNumeric(DAC_CurveList, DFD.DAC.CurveSelect.Value)
             ReportData.DAC.CurveSelect.Value = Lbl_DAC_CurveSelect.Text
@@ -333,7 +333,7 @@ Partial Public Class Frm_Waveform
         ReportData.UTILS.Click.Value = Lbl_Utils_Click.Text
         Lbl_Utils_Smooth.Text = IsTextNumeric(Smoothing, DFD.UTILS.Smooth.Value)
         ReportData.UTILS.Smooth.Value = Lbl_Utils_Smooth.Text
-        Lbl_Units_Alarm.Text = IsTextNumeric(Screen_Colour, DFD.UTILS.Alarm.Value)
+        Lbl_Units_Alarm.Text = IsTextNumeric(Alarm, DFD.UTILS.Alarm.Value)
         ReportData.UTILS.Alarm.Value = Lbl_Units_Alarm.Text
         Lbl_Screen_Type.Text = IsTextNumeric(Screen_Type, DFD.VIDEO.mode.Value)
         ReportData.VIDEO.mode.Value = Lbl_Screen_Type.Text

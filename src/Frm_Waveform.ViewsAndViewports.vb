@@ -39,10 +39,8 @@ Partial Public Class Frm_Waveform
             DuelViewModeChange(DuelModeActive, 1)
 
             'reset in log view
-            Dim newPoint As System.Drawing.Point
-            newPoint = New System.Drawing.Point(225, 475)
             Me.Tab_CalibrationData.Height = 153
-            Me.Tab_CalibrationData.Location = newPoint
+            Me.Tab_CalibrationData.Location = New System.Drawing.Point(225, 475)
 
             RestoreAlogTabState()
         ElseIf Mode = 2 Then
@@ -54,10 +52,8 @@ Partial Public Class Frm_Waveform
             PictureBox1.Top = 0
             PictureBox1.Left = 225
 
-            Dim newPoint As System.Drawing.Point
-            newPoint = New System.Drawing.Point(225, 240)
             Me.Tab_CalibrationData.Height = 388
-            Me.Tab_CalibrationData.Location = newPoint
+            Me.Tab_CalibrationData.Location = New System.Drawing.Point(225, 240)
 
             RestorePanelTabState()
 
@@ -220,12 +216,12 @@ Partial Public Class Frm_Waveform
     ''' Populates the panel treeview by adding them to the GUI
     '''</summary>
     Public Sub Populate_Panel_TreeView()
-        Dim SearchTerm As String
+        Dim NodeText As String
         Dim FolderDevider() As String
-        Dim subnode As DevComponents.AdvTree.Node
-        Dim RootNode As DevComponents.AdvTree.Node
+        Dim GroupNode As DevComponents.AdvTree.Node
+        Dim PanelNode As DevComponents.AdvTree.Node
         Dim Interval As Integer 'Defines group size [10,20...100]
-        Dim tempnode As DevComponents.AdvTree.Node
+        Dim FileNode As DevComponents.AdvTree.Node
         Dim j As Integer
         Dim i As Integer
         Dim NoOfEntries As Integer '100 panels currently
@@ -235,59 +231,59 @@ Partial Public Class Frm_Waveform
         ' the last backslash of its path. Under each root, panels 1 to 100 are grouped by 20:
         ' "Panels 1 To 20" through "Panels 81 To 100".
         Interval = 20
-        NoOfEntries = 100
+        NoOfEntries = MaxPanels
         Me.Atv_Panels.Nodes.Clear()
         For index = 0 To 1
             If PCDataFile(index).IsLoaded = True Then
 
                 FolderDevider = Split(PCDataFile(index).Filename, "\")
-                SearchTerm = FolderDevider(FolderDevider.GetUpperBound(0))
+                NodeText = FolderDevider(FolderDevider.GetUpperBound(0))
 
-                tempnode = New DevComponents.AdvTree.Node()
-                tempnode.Text = SearchTerm
-                Atv_Panels.Nodes.Add(tempnode)
+                FileNode = New DevComponents.AdvTree.Node()
+                FileNode.Text = NodeText
+                Atv_Panels.Nodes.Add(FileNode)
 
                 ' / is floating-point division here: 100 / 20 - 1 = 4, so j runs from 0 to 4. An
                 ' Interval that does not divide NoOfEntries evenly gets rounded when the bound
                 ' becomes an Integer.
                 For j = 0 To (NoOfEntries / Interval) - 1 '[5] 
-                    SearchTerm = "Panels " & (j * Interval) + 1 & " To " & (j + 1) * Interval
-                    subnode = New DevComponents.AdvTree.Node()
-                    subnode.Text = SearchTerm
-                    tempnode.Nodes.Add(subnode, DevComponents.AdvTree.eTreeAction.Code)
+                    NodeText = "Panels " & (j * Interval) + 1 & " To " & (j + 1) * Interval
+                    GroupNode = New DevComponents.AdvTree.Node()
+                    GroupNode.Text = NodeText
+                    FileNode.Nodes.Add(GroupNode, DevComponents.AdvTree.eTreeAction.Code)
 
                     'Generate the childnodes for each node
                     For i = 1 To Interval 'Creates the nodes
                         ' Panel numbers run from 1 to 100 (j = 2, i = 5 gives 45), so Panels must
                         ' be indexable up to 100. Only valid panels get a node.
                         If PCDataFile(index).Panels(j * Interval + i).IsValid Then
-                            RootNode = New DevComponents.AdvTree.Node()
-                            SearchTerm = "Panel " & j * Interval + i
-                            RootNode.Text = SearchTerm
-                            RootNode.Tag = j * Interval + i
+                            PanelNode = New DevComponents.AdvTree.Node()
+                            NodeText = "Panel " & j * Interval + i
+                            PanelNode.Text = NodeText
+                            PanelNode.Tag = j * Interval + i
 
                             If PCDataFile(index).Panels(j * Interval + i).IsValid = True Then 'Panel structure is Initialised
 
                                 ' A label that is empty, or exactly 25 spaces, counts as unset.
                                 ' Any other label is shown after the panel number.
                                 If (Not (PCDataFile(index).Panels(j * Interval + i).Notes.Label.Value = "                         ")) And (PCDataFile(index).Panels(j * Interval + i).Notes.Label.Value.Length > 0) Then
-                                    SearchTerm = j * Interval + i & " - " & (PCDataFile(index).Panels(j * Interval + i).Notes.Label.Value)
+                                    NodeText = j * Interval + i & " - " & (PCDataFile(index).Panels(j * Interval + i).Notes.Label.Value)
                                     ' The numeric tag set above is replaced by "file,panel", e.g.
                                     ' "1,45" for panel 45 of the second file.
-                                    RootNode.Tag = index & "," & j * Interval + i 'stores the file number and associated panel number
+                                    PanelNode.Tag = index & "," & j * Interval + i 'stores the file number and associated panel number
                                 Else
-                                    SearchTerm = j * Interval + i & " - " & "Panel " & j * Interval + i
-                                    RootNode.Tag = index & "," & j * Interval + i 'stores the file number and associated panel number
+                                    NodeText = j * Interval + i & " - " & "Panel " & j * Interval + i
+                                    PanelNode.Tag = index & "," & j * Interval + i 'stores the file number and associated panel number
                                 End If
-                                RootNode.Text = SearchTerm
+                                PanelNode.Text = NodeText
 
-                                RootNode.ImageIndex = 1 'Sets the icon type for valid panels
+                                PanelNode.ImageIndex = 1 'Sets the icon type for valid panels
 
                             Else
-                                RootNode.ImageIndex = 0 'Sets the icon type for invalid panels
+                                PanelNode.ImageIndex = 0 'Sets the icon type for invalid panels
                             End If
                             'Adds the node to the treeview
-                            subnode.Nodes.Add(RootNode, DevComponents.AdvTree.eTreeAction.Code)
+                            GroupNode.Nodes.Add(PanelNode, DevComponents.AdvTree.eTreeAction.Code)
                         End If
                     Next
                 Next
@@ -327,10 +323,10 @@ Partial Public Class Frm_Waveform
         Dim LocalX As Integer
         Dim LocalY As Integer
         Dim Viewport As Integer
-        Dim Index As String()
+        Dim TagParts As String()
         Dim FileType As String
         Dim FileNumber As Integer
-        Dim AlogIndex As Integer
+        Dim ItemIndex As Integer
 
         'Gets X and Y coords
         LocalX = e.X - Frm_MainContainer.DesktopLocation.X
@@ -347,18 +343,18 @@ Partial Public Class Frm_Waveform
                 ' SelectedNode must hold three comma-separated parts: type letter, file number and
                 ' item index. For example, "P,0,12" loads Panels(12) of file 0. With fewer parts
                 ' this throws. An unknown letter leaves the data unchanged but still repaints.
-                Index = Split(SelectedNode, ",")
-                FileType = Index(0)
-                FileNumber = Index(1)
-                AlogIndex = Index(2)
+                TagParts = Split(SelectedNode, ",")
+                FileType = TagParts(0)
+                FileNumber = TagParts(1)
+                ItemIndex = TagParts(2)
                 SelectedViewPort = Viewport
                 'Selects the data type
                 If FileType = "A" Then
-                    ViewPortData(SelectedViewPort) = PCDataFile(FileNumber).Alogs(AlogIndex)
+                    ViewPortData(SelectedViewPort) = PCDataFile(FileNumber).Alogs(ItemIndex)
                 ElseIf FileType = "P" Then
-                    ViewPortData(SelectedViewPort) = PCDataFile(FileNumber).Panels(AlogIndex)
+                    ViewPortData(SelectedViewPort) = PCDataFile(FileNumber).Panels(ItemIndex)
                 ElseIf FileType = "B" Then
-                    ViewPortData(SelectedViewPort) = PCDataFile(FileNumber).DFDBScan(AlogIndex)
+                    ViewPortData(SelectedViewPort) = PCDataFile(FileNumber).DFDBScan(ItemIndex)
                 End If
 
                 ' Viewport 1 sets PictureBox1Update before its repaint. GetViewPort never returns
@@ -510,7 +506,6 @@ Partial Public Class Frm_Waveform
 
 #Region "Right Mouse Click Procedure to Copy Picture to Clipboard"
     Private Sub PictureBox1_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox1.MouseClick
-        Dim Bmp As Bitmap = Nothing
         Dim FileName As String
 
         FileName = Application.UserAppDataPath & "\ASCANIMAGE.bmp"
@@ -591,7 +586,7 @@ Partial Public Class Frm_Waveform
 
             ' In dual mode several viewports paint in turn, and each would rewrite the shared
             ' calibration tabs with its own data.
-            If Not (DuelModeActive = True) Then 'Displays the calibration data in a normal mode
+            If Not DuelModeActive Then 'Displays the calibration data in a normal mode
                 Refresh_CalTab_Labels(DFDStructSend)
                 Display_Cal(DFDStructSend)
                 Refresh_Panel_CalTab_Labels(DFDStructSend)

@@ -58,8 +58,7 @@ Partial Public Class Frm_Waveform
 #Region "Variable Declrations"
 
     ''' <summary>
-    ''' A Const is fixed at compile time, so every use sees the same value. It cannot be changed at
-    ''' run time.
+    ''' The screen mode of the B-scan view (ChangeScreenMode; 1 is the log view, 2 the panel view).
     ''' </summary>
     Const BScanView As Integer = 3
 
@@ -92,13 +91,11 @@ Partial Public Class Frm_Waveform
     Private LabelsStruct As DataStructures.DFDType
     Private BScanLabelsStruct As DataStructures.DFDType
     ''' <summary>
-    ''' An enum field starts at 0, which is Tab_Gate1. An unassigned state therefore cannot be told
-    ''' apart from one explicitly set to Tab_Gate1.
+    ''' Which log-view tabs were visible, and the active viewport, when the log view was left.
     ''' </summary>
     Private AlogTabState As Frm_Waveform.T_Alog_Tabs
     ''' <summary>
-    ''' This starts at 0, which is tab_TestDetails. A freshly created form and one that has stored
-    ''' tab_TestDetails look the same.
+    ''' Which panel-view tabs were visible when the panel view was left.
     ''' </summary>
     Private PanelTabState As Frm_Waveform.T_Panal_Tabs
 

@@ -23,17 +23,13 @@ Partial Public Class Frm_Waveform
     ''' (Alogs, Panels, BScans) holding the valid entries of that file.
     ''' </summary>
     Public Sub Populate_File_View()
-        Dim i As Integer
         Dim j As Integer
-        Dim k As Integer
         Dim l As Integer
         Dim SplitString() As String
-        Dim FileName As String = ""
         Dim Notename As String
         Dim FileNode As Node
         Dim Nd As Node
         Dim Temp As String
-        Dim tv As AdvTree = Trv_Alogs
         Notename = ""
         ' Clearing first means repeated calls replace the tree rather than adding duplicate file
         ' nodes.
@@ -65,7 +61,7 @@ Partial Public Class Frm_Waveform
                 For j = 1 To PCDataFile(l).Alogs.GetUpperBound(0)
                     If PCDataFile(l).Alogs(j).IsValid = True Then
                         Nd = New Node
-                        Notename = "Alog " + CStr((j))
+                        Notename = "Alog " + CStr(j)
                         Nd.Text = Notename
                         Nd.Tag = j
                         If PCDataFile(l).Alogs(j).IsValid = True Then
@@ -131,7 +127,7 @@ Partial Public Class Frm_Waveform
                 For j = 1 To PCDataFile(l).DFDBScan.GetUpperBound(0) - 1
                     If PCDataFile(l).DFDBScan(j).IsValid = True Then
                         Nd = New Node
-                        Notename = "BScan " + CStr((j))
+                        Notename = "BScan " + CStr(j)
                         Nd.Text = Notename
                         Nd.Tag = j
                         If PCDataFile(l).DFDBScan(j).IsValid = True Then
@@ -166,8 +162,7 @@ Partial Public Class Frm_Waveform
 
         Dim Max_A_Logs As Integer = 100
         Dim Notename As String
-        Dim Max_Num_Alogs As Integer = 800
-        Dim Thousands As Integer
+        Dim Max_Num_Alogs As Integer = MaxAlogs
 
         Trv_Alogs.Nodes.Clear()
         For k As Integer = 0 To MaxNumberofDFDFiles
@@ -181,7 +176,7 @@ Partial Public Class Frm_Waveform
                 FileNode.Text = FileName
                 Trv_Alogs.Nodes.Add(FileNode)
                 '-------------------------------------------------------------------------------------------------
-                For i As Integer = 0 To ((Max_Num_Alogs / Max_A_Logs) - 1)
+                For i As Integer = 0 To Max_Num_Alogs / Max_A_Logs - 1
                     ' With 800 and 100 there are 8 groups; i = 2 gives "Alogs 201 To 300".
                     ' Max_Num_Alogs should stay a multiple of Max_A_Logs so the group count comes
                     ' out whole.
@@ -195,9 +190,9 @@ Partial Public Class Frm_Waveform
                         If PCDataFile(k).Alogs(i * Max_A_Logs + j).IsValid = True Then
                             '--------------------------------------------------
                             Dim Nd As Node = New Node
-                            Notename = "Alog " + CStr((i * Max_A_Logs + j))
+                            Notename = "Alog " + CStr(i * Max_A_Logs + j)
                             Nd.Text = Notename
-                            Nd.Tag = (i * Max_A_Logs + j)
+                            Nd.Tag = i * Max_A_Logs + j
                             If PCDataFile(k).Alogs(i * Max_A_Logs + j).IsValid = True Then
                                 ' A label equal to the 25-space blank value, or an empty label,
                                 ' gets the default "n - Alog n" text.
@@ -205,7 +200,7 @@ Partial Public Class Frm_Waveform
                                     Notename = CStr(i * Max_A_Logs + j) + " - " + PCDataFile(k).Alogs(i * Max_A_Logs + j).Notes.Label.Value
                                     Nd.Text = Notename
                                 Else
-                                    Notename = CStr(i * Max_A_Logs + j) + " - " + "Alog " + CStr((i * Max_A_Logs + j))
+                                    Notename = CStr(i * Max_A_Logs + j) + " - " + "Alog " + CStr(i * Max_A_Logs + j)
                                     Nd.Text = Notename
 
                                 End If
@@ -233,10 +228,9 @@ Partial Public Class Frm_Waveform
     ''' </summary>
     Public Sub Populate_BScan_TreeView()
 
-        Dim Max_A_Logs As Integer = 20
+        Dim BScans_Per_Group As Integer = 20
         Dim Notename As String
-        Dim Max_Num_Alogs As Integer = 100
-        Dim Thousands As Integer
+        Dim Max_Num_BScans As Integer = MaxBScans
         Trv_BScans.Nodes.Clear()
         ' Only the first two data files are read here, whatever MaxNumberofDFDFiles is.
         For k As Integer = 0 To 1
@@ -250,30 +244,30 @@ Partial Public Class Frm_Waveform
                 FileNode.Text = FileName
                 Trv_BScans.Nodes.Add(FileNode)
                 '-------------------------------------------------------------------------------------------------
-                For i As Integer = 0 To ((Max_Num_Alogs / Max_A_Logs) - 1)
+                For i As Integer = 0 To Max_Num_BScans / BScans_Per_Group - 1
                     ' i = 1 gives "BScan 21 To 40".
-                    Notename = "BScan " + CStr(i * Max_A_Logs + 1) + " To " + CStr((i + 1) * Max_A_Logs)
+                    Notename = "BScan " + CStr(i * BScans_Per_Group + 1) + " To " + CStr((i + 1) * BScans_Per_Group)
                     Dim Nd1 As Node = New Node
                     Nd1.Text = Notename
                     FileNode.Nodes.Add(Nd1, eTreeAction.Code)
-                    For j As Integer = 1 To Max_A_Logs
-                        If PCDataFile(k).DFDBScan(i * Max_A_Logs + j).IsValid = True Then
+                    For j As Integer = 1 To BScans_Per_Group
+                        If PCDataFile(k).DFDBScan(i * BScans_Per_Group + j).IsValid = True Then
                             '--------------------------------------------------
                             Dim Nd As Node = New Node
-                            Notename = "BScan " + CStr((i * Max_A_Logs + j))
+                            Notename = "BScan " + CStr(i * BScans_Per_Group + j)
                             Nd.Text = Notename
-                            Nd.Tag = (i * Max_A_Logs + j)
-                            If PCDataFile(k).DFDBScan(i * Max_A_Logs + j).IsValid = True Then
+                            Nd.Tag = i * BScans_Per_Group + j
+                            If PCDataFile(k).DFDBScan(i * BScans_Per_Group + j).IsValid = True Then
                                 ' A label equal to the 25-space blank value keeps the plain "BScan
                                 ' n" text set above.
-                                If PCDataFile(k).DFDBScan(i * Max_A_Logs + j).Notes.Label.Value <> "                         " Then
-                                    Notename = CStr(i * Max_A_Logs + j) + " - " + PCDataFile(k).DFDBScan(i * Max_A_Logs + j).Notes.Label.Value
+                                If PCDataFile(k).DFDBScan(i * BScans_Per_Group + j).Notes.Label.Value <> "                         " Then
+                                    Notename = CStr(i * BScans_Per_Group + j) + " - " + PCDataFile(k).DFDBScan(i * BScans_Per_Group + j).Notes.Label.Value
                                     Nd.Text = Notename
                                 End If
-                                Nd.Tag = CStr(k) + "," + CStr(i * Max_A_Logs + j)
+                                Nd.Tag = CStr(k) + "," + CStr(i * BScans_Per_Group + j)
                                 Nd.ImageIndex = 1
                             Else
-                                Nd.Tag = CStr(k) + "," + CStr(i * Max_A_Logs + j)
+                                Nd.Tag = CStr(k) + "," + CStr(i * BScans_Per_Group + j)
                                 Nd.ImageIndex = 0
                             End If
                             '---------------------------------------------------

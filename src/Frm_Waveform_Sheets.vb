@@ -52,12 +52,12 @@ Partial Public Class Frm_Waveform
         '1 for quadrant view
         '2 for large wave view
         Dim ThumbSpace As Integer = 5
-        Dim DAS_Top_Margin As Integer = 0
-        Dim DAS_Right_Margin As Integer = 836
-        Dim MeasurementTag_Start As Integer = 529
-        Dim Warning_Left_Start As Integer = 225
-        Dim Warning_Top_Start As Integer = 0
-        Dim Warning_Top_Second_Row As Integer = 239
+        Dim Top_Row_Start As Integer = 0
+        Dim Thumb_Column_Start As Integer = 836
+        Dim Right_Column_Start As Integer = 529
+        Dim Left_Column_Start As Integer = 225
+        Dim Thumb_Top_Start As Integer = 0
+        Dim Second_Row_Start As Integer = 239
         'single screen view
         Dim SingleView_Pic_Size As Size
         Dim ThumbView_Pic_Size As Size
@@ -87,16 +87,16 @@ Partial Public Class Frm_Waveform
             Pic_ViewPort2.Size = SingleView_Pic_Size
             Pic_ViewPort3.Size = SingleView_Pic_Size
             Pic_ViewPort4.Size = SingleView_Pic_Size
-            PictureBox1.Top = DAS_Top_Margin
-            PictureBox1.Left = Warning_Left_Start
+            PictureBox1.Top = Top_Row_Start
+            PictureBox1.Left = Left_Column_Start
             ' Columns start at 225 and 529; 225 + 301 = 526 leaves a 3 pixel gap. Rows start at 0
             ' and 239, which is 236 + 3.
-            Pic_ViewPort2.Left = MeasurementTag_Start
-            Pic_ViewPort2.Top = DAS_Top_Margin
-            Pic_ViewPort3.Left = Warning_Left_Start
-            Pic_ViewPort3.Top = Warning_Top_Second_Row
-            Pic_ViewPort4.Left = MeasurementTag_Start
-            Pic_ViewPort4.Top = Warning_Top_Second_Row
+            Pic_ViewPort2.Left = Right_Column_Start
+            Pic_ViewPort2.Top = Top_Row_Start
+            Pic_ViewPort3.Left = Left_Column_Start
+            Pic_ViewPort3.Top = Second_Row_Start
+            Pic_ViewPort4.Left = Right_Column_Start
+            Pic_ViewPort4.Top = Second_Row_Start
             Pic_ViewPort5.Visible = False
         ElseIf DuelViewMode = 2 Then
             ' The large view starts out showing what viewport 1 holds.
@@ -111,23 +111,23 @@ Partial Public Class Frm_Waveform
             Pic_ViewPort3.Size = ThumbView_Pic_Size
             Pic_ViewPort4.Size = ThumbView_Pic_Size
 
-            PictureBox1.Top = Warning_Top_Start
+            PictureBox1.Top = Thumb_Top_Start
             ' Thumbnails stack at x = 836, right of the large view, which spans 225 to 827.
-            PictureBox1.Left = DAS_Right_Margin
-            Pic_ViewPort2.Left = DAS_Right_Margin
+            PictureBox1.Left = Thumb_Column_Start
+            Pic_ViewPort2.Left = Thumb_Column_Start
             ' Each thumbnail sits 118 + 5 below the last, giving tops 0, 123, 246 and 369.
             Pic_ViewPort2.Top = PictureBox1.Top + PictureBox1.Height + ThumbSpace
-            Pic_ViewPort3.Left = DAS_Right_Margin
+            Pic_ViewPort3.Left = Thumb_Column_Start
             Pic_ViewPort3.Top = Pic_ViewPort2.Top + Pic_ViewPort2.Height + ThumbSpace
-            Pic_ViewPort4.Left = DAS_Right_Margin
+            Pic_ViewPort4.Left = Thumb_Column_Start
             Pic_ViewPort4.Top = Pic_ViewPort3.Top + Pic_ViewPort3.Height + ThumbSpace
             '
             'Large Duel View
             '
             Pic_ViewPort5.Height = 472
             Pic_ViewPort5.Width = 602
-            Pic_ViewPort5.Left = Warning_Left_Start
-            Pic_ViewPort5.Top = DAS_Top_Margin
+            Pic_ViewPort5.Left = Left_Column_Start
+            Pic_ViewPort5.Top = Top_Row_Start
             Pic_ViewPort5.Visible = True
         End If
         ' Every layout change makes viewport 1 active and moves the label onto it.
@@ -167,7 +167,7 @@ Partial Public Class Frm_Waveform
         Call Populate_BScan_TreeView()
         ' The tree is rebuilt before the screen mode switches, so the B-scan list is current when
         ' it appears.
-        Call ChangeScreenMode(3)
+        Call ChangeScreenMode(BScanView)
         PictureBox1.Refresh()
         Pic_ViewPort2.Refresh()
         Pic_ViewPort3.Refresh()
@@ -193,18 +193,18 @@ Partial Public Class Frm_Waveform
                     ' fills the wave array.
                     SelectedViewPort = 1
                     BScanViews(SelectedViewPort) = DFDBScan(SelectedNode)
-                    Dim splitcharacters() As Double
-                    Dim arrwaves() As String
+                    Dim WaveSamples() As Double
+                    Dim WaveParts() As String
                     Dim intwave As Integer
 
                     ' Wave data is comma-separated text, stored 1-based with slot 0 left at 0;
                     ' "12,7,30" gives {0, 12, 7, 30}. Val turns non-numeric text into 0.
-                    arrwaves = Split(DFDBScan(SelectedNode).BScanData.WaveData, ",")
-                    ReDim splitcharacters(arrwaves.GetUpperBound(0) + 1)
-                    For intwave = 0 To arrwaves.GetUpperBound(0)
-                        splitcharacters(intwave + 1) = Val(arrwaves(intwave))
+                    WaveParts = Split(DFDBScan(SelectedNode).BScanData.WaveData, ",")
+                    ReDim WaveSamples(WaveParts.GetUpperBound(0) + 1)
+                    For intwave = 0 To WaveParts.GetUpperBound(0)
+                        WaveSamples(intwave + 1) = Val(WaveParts(intwave))
                     Next
-                    Set_Current_BScanWaveArray(splitcharacters, Val(DFDBScan(SelectedNode).CAL.Range.Value))
+                    Set_Current_BScanWaveArray(WaveSamples, Val(DFDBScan(SelectedNode).CAL.Range.Value))
                     PictureBox1.Refresh()
                     'change Display based on duel mdoe selection
                 Else
@@ -236,7 +236,6 @@ Partial Public Class Frm_Waveform
         If Trv_Alogs.SelectedIndex <> -1 AndAlso e.Button = Windows.Forms.MouseButtons.Right Then
             If Trv_Alogs.SelectedNode.Level = 0 Then
                 Ctx_StoreDelete.Show(Trv_Alogs, e.Location)
-            ElseIf Trv_Alogs.SelectedIndex > 0 Then
             End If
         End If
 
@@ -289,8 +288,6 @@ Partial Public Class Frm_Waveform
             Frm_Communications.Show()
             Frm_Communications.Set_Text_Label(My.Resources.RS_Current_Settings)
 
-            If PCDataFile(0).IsLoaded = True Then
-            End If
             ' Slot 0 holds the instrument's current settings and is marked loaded and renamed
             ' before the download, whatever it held before.
             PCDataFile(0).IsLoaded = True
@@ -361,7 +358,6 @@ Partial Public Class Frm_Waveform
 
     Private Sub PictureBox2_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Pic_ViewPort2.MouseClick
         Dim Path As String
-        Dim MyAscanImage As Bitmap = Nothing
         Path = Application.UserAppDataPath & "\ASCANIMAGE.bmp"
         If e.Button = Windows.Forms.MouseButtons.Right Then
             Ctx_Clipboard.Refresh()
