@@ -131,7 +131,7 @@ Partial Public Class Frm_InspectionPlan
         Return Enumerable.Range(1, Grid.Rows.Count - 1).Select(Function(Row) CStr(Grid(Row, 1))).ToArray()
     End Function
 
-    ''' <summary>Sizes a labels grid to Count rows, keeping the labels it has and giving new rows Default(row).</summary>
+    ''' <summary>Sizes a labels grid to Count rows, keeping the labels it has and giving new rows DefaultLabel(row).</summary>
     Private Shared Sub SizeLabelsGrid(ByVal Grid As C1.Win.C1FlexGrid.C1FlexGrid, ByVal Caption As String, ByVal Count As Integer,
                                       ByVal Labels() As String, ByVal DefaultLabel As Func(Of Integer, String))
         Dim Kept As Integer = Grid.Rows.Count - 1
@@ -307,20 +307,20 @@ Partial Public Class Frm_InspectionPlan
     End Function
 
     Private Sub Show_Plan_Summary(ByVal Index As Integer)
-        Dim Plan As ISP_SettingsType = If(Index >= 0, InspectionPlans(Index).ISP_Settings, New ISP_SettingsType)
+        Dim Settings As ISP_SettingsType = If(Index >= 0, InspectionPlans(Index).ISP_Settings, New ISP_SettingsType)
         Dim Shown As Boolean = Index >= 0
-        Txt_PlanName.Text = Plan.Location_ID
-        Txt_PlanDescription.Text = Plan.Location_Notes
-        Txt_Notes.Text = If(Plan.Notes Is Nothing, "", String.Join(", ", Plan.Notes.Where(Function(Note) Note <> "")))
-        Txt_GridMode.Text = If(Not Shown, "", If(Plan.GridMode = 1, My.Resources.RS_GrideMode2, My.Resources.RS_GridMode1))
-        Txt_Grid_X.Text = If(Shown, CStr(Plan.Columns), "")
-        Txt_Grid_Y.Text = If(Shown, CStr(Plan.Rows), "")
-        Txt_Increment.Text = If(Not Shown, "", If(Plan.IncrementMode = 1, My.Resources.RS_IncMode2, My.Resources.RS_IncMode1))
+        Txt_PlanName.Text = Settings.Location_ID
+        Txt_PlanDescription.Text = Settings.Location_Notes
+        Txt_Notes.Text = If(Settings.Notes Is Nothing, "", String.Join(", ", Settings.Notes.Where(Function(Note) Note <> "")))
+        Txt_GridMode.Text = If(Not Shown, "", If(Settings.GridMode = 1, My.Resources.RS_GrideMode2, My.Resources.RS_GridMode1))
+        Txt_Grid_X.Text = If(Shown, CStr(Settings.Columns), "")
+        Txt_Grid_Y.Text = If(Shown, CStr(Settings.Rows), "")
+        Txt_Increment.Text = If(Not Shown, "", If(Settings.IncrementMode = 1, My.Resources.RS_IncMode2, My.Resources.RS_IncMode1))
         Txt_Store.Text = If(Shown, {My.Resources.RS_StoreMode1, My.Resources.RS_StoreMode2, My.Resources.RS_StoreMode3,
-                                    My.Resources.RS_StoreMode4}(Plan.StoreMode), "")
-        Txt_AlarmL.Text = If(Shown And Plan.AlarmsOn, CStr(Plan.AlarmMin), If(Shown, My.Resources.RS_NoAlarmsEnabled, ""))
-        Txt_AlarmH.Text = If(Shown And Plan.AlarmsOn, CStr(Plan.AlarmMax), "")
-        Txt_NotesMode.Text = If(Not Shown, "", If(Plan.NotesMode = 1, My.Resources.RS_AlwaysAsk, My.Resources.RS_LongPress))
+                                    My.Resources.RS_StoreMode4}(Settings.StoreMode), "")
+        Txt_AlarmL.Text = If(Shown And Settings.AlarmsOn, CStr(Settings.AlarmMin), If(Shown, My.Resources.RS_NoAlarmsEnabled, ""))
+        Txt_AlarmH.Text = If(Shown And Settings.AlarmsOn, CStr(Settings.AlarmMax), "")
+        Txt_NotesMode.Text = If(Not Shown, "", If(Settings.NotesMode = 1, My.Resources.RS_AlwaysAsk, My.Resources.RS_LongPress))
     End Sub
 
     Private Sub LstView_Inspections_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LstView_Inspections.SelectedIndexChanged

@@ -63,8 +63,7 @@ Partial Public Class Frm_InspectionPlan
     'Used to manipulate the worksheet
     Dim ActiveWorkbook As SpreadsheetGear.IWorkbook
     ''' <summary>
-    ''' Dim at class scope makes these message strings Private. Each is Nothing until code in the
-    ''' form assigns it.
+    ''' Message texts, loaded from the resources in New.
     ''' </summary>
     Dim WorksheetVersion As String
     Dim WorkSheetVersionHeading As String
@@ -76,19 +75,16 @@ Partial Public Class Frm_InspectionPlan
     Dim WorksheetRegenMessage As String
 
     ''' <summary>
-    ''' LastWizzardPage has no size here, so it is Nothing until it is created with ReDim or
-    ''' assigned. Indexing it before then throws a NullReferenceException.
+    ''' The wizard pages left going forward, for Back.
     ''' </summary>
     Dim LastWizzardPage() As DevComponents.DotNetBar.PanelEx
     ''' <summary>
-    ''' With no initializer, WizardStageCount starts at 0 each time the form is created.
+    ''' How many pages LastWizzardPage holds.
     ''' </summary>
     Dim WizardStageCount As Integer
 
     ''' <summary>
-    ''' CA_Notes is Public and starts as Nothing, like the wizard page array. Code outside the form
-    ''' can replace the array or its elements. That changes only which text boxes the array refers
-    ''' to, not the controls shown on the form.
+    ''' The plan's note text boxes Txt_Note1 to Txt_Note15, in order (set in New).
     ''' </summary>
     Public CA_Notes As DevComponents.DotNetBar.Controls.TextBoxX()
 

@@ -1,7 +1,7 @@
 Imports System.Threading
 
 ''' <summary>
-''' The instrument jobs, against the instrument stand-in (stubs/Instrument) holding example.dfd on
+''' Talking to the instrument, against the instrument stand-in (stubs/Instrument) holding example.dfd on
 ''' one of two ports that socat links; each test starts its own pair on fresh /tmp names. The
 ''' tests run with LD_PRELOAD of stubs/Serial's library (test.sh), which socat and the stand-in
 ''' inherit.
